@@ -26,6 +26,23 @@ Partial Public Class FrmMain
     Private gsngRatioP39 As Single
     Private gsngRatioP40 As Single
     Private gsngRatioP41 As Single
+    Private gsngRatioP42 As Single
+    Private gsngRatioP43 As Single
+    Private gsngRatioP44 As Single
+    Private gsngRatioP45 As Single
+    Private gsngRatioP46 As Single
+    Private gsngRatioP47 As Single
+    Private gsngRatioP48 As Single
+    Private gsngRatioP49 As Single
+    Private gsngRatioP50 As Single
+    Private gsngRatioP51 As Single
+    Private gsngRatioP52 As Single
+    Private gsngRatioP53 As Single
+    Private gsngRatioP54 As Single
+    Private gsngRatioP55 As Single
+    Private gsngRatioP56 As Single
+    Private gsngRatioP57 As Single
+    Private gsngRatioP58 As Single
 
     ''' <summary>
     ''' Boxes 59 to 73 are the sources and 27 to 41 their display frames, paired at an offset of 32:

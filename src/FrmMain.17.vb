@@ -1045,7 +1045,7 @@ Partial Public Class FrmMain
         ' a failed write throws after the user has seen it.
         strDir = Application.StartupPath
         strFileName = "ParamRoot.dat"
-        strFilePath = strDir & "\" & strFileName
+        strFilePath = strDir & IO.Path.DirectorySeparatorChar & strFileName
         ' Append is False, so an existing ParamRoot.dat is overwritten rather than extended.
         ' Encoding.Default is the system ANSI code page, so whatever reads this file must use the
         ' same encoding.
@@ -1056,7 +1056,9 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub ComboBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.Click
+    Private Sub ComboBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.Click, ComboBox1.SelectedIndexChanged
+        ' 全ての写真はそのまま、日付は yyyy/MM/dd → yyyyMMdd
+        gstrSelectedDate = Replace(ComboBox1.Text & "", "/", "")
     End Sub
 
 End Class

@@ -76,7 +76,7 @@ Partial Public Class FrmMain
         ' count files in the order GetFiles returns them, and that order is not guaranteed to be
         ' sorted. TextBox1 therefore points at the same picture only while that order stays the
         ' same between clicks.
-        drctoryImg = New System.IO.DirectoryInfo("C:\meldaria\bmpimage\")
+        drctoryImg = New System.IO.DirectoryInfo(ToaFolder("bmpimage"))
         ' Exact string match. Only "全ての写真" lists everything, and any other value filters by file
         ' name.
         Select Case gstrSelectedDate

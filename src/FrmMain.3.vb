@@ -76,10 +76,10 @@ Partial Public Class FrmMain
                 Dim strSplit As String()
 
                 ' Rebuilds the folder with a trailing backslash, so "C:\a\b.jpg" becomes "C:\a\".
-                strSplit = files(0).Split("\")
+                strSplit = files(0).Split(IO.Path.DirectorySeparatorChar)
                 If LBound(strSplit) < UBound(strSplit) Then
                     For i = LBound(strSplit) To UBound(strSplit) - 1
-                        strDirName = strDirName & strSplit(i) & "\"
+                        strDirName = strDirName & strSplit(i) & IO.Path.DirectorySeparatorChar
                     Next
                 End If
 
@@ -120,8 +120,8 @@ Partial Public Class FrmMain
                 '①選択された「写真」のフォルダから
                 '　画像ファイル「JPG,BMP,PNG」をコピーする'
                 Dim pstrFolder As String
-                pstrFolder = "C:\toa\bmpimage"
-                Directory.CreateDirectory(pstrFolder & "\")
+                pstrFolder = ToaFolder("bmpimage")
+                Directory.CreateDirectory(pstrFolder)
                 Dim strPrnPath As String
                 strPrnPath = ""
                 strPrnPath = strDirName
@@ -129,11 +129,11 @@ Partial Public Class FrmMain
 
                 ' When the photo was dropped from the work folder itself, its files are the source
                 ' and are not deleted.
-                If strDirName = "C:\toa\bmpimage\" Then
+                If strDirName = ToaFolder("bmpimage") Then
 
                 Else
                     ' Clears the previous load's copies. Only files are deleted; subfolders stay.
-                    DeleteFiles("C:\toa\bmpimage")               ' 空フォルダ作成 '    '
+                    DeleteFiles(ToaFolder("bmpimage"))               ' 空フォルダ作成 '    '
                 End If
 
                 If Len(strPrnPath) < 2 Then Exit Sub
@@ -197,7 +197,7 @@ Partial Public Class FrmMain
                         Case ".bmp", ".jpg", ".png", ".BMP", ".JPG", ".PNG"
                             ' Work-folder files are only counted, not dated or copied again, so
                             ' the date list then holds only "全ての写真".
-                            If strDirName = "C:\toa\bmpimage\" Then
+                            If strDirName = ToaFolder("bmpimage") Then
                                 GoTo TAGMAKE1
                             End If
 
@@ -229,12 +229,12 @@ Partial Public Class FrmMain
                                 Dim fst As New System.IO.FileStream(myFileInfo1.FullName, System.IO.FileMode.Open)
                                 PictureBox2.Image = System.Drawing.Image.FromStream(fst)
                                 fst.Close()
-                                DispPic2toPic26(pstrFolder & "\" & pstrData(2) & "_" & myFileInfo1.Name)
+                                DispPic2toPic26(pstrFolder & pstrData(2) & "_" & myFileInfo1.Name)
 
                             Else
                                 ' Overwrite is on, so an existing file with the same dated name is
                                 ' replaced.
-                                System.IO.File.Copy(myFileInfo1.FullName, "C:\toa\bmpimage\" & pstrData(2) & "_" & myFileInfo1.Name, True)
+                                System.IO.File.Copy(myFileInfo1.FullName, ToaFolder("bmpimage") & pstrData(2) & "_" & myFileInfo1.Name, True)
                             End If
 
                             '　ファイル明細エリア'          ' 選択された写真のコピー数
@@ -276,7 +276,7 @@ TAGMAKE2:
                 rec2 = 1
                 PageNo = Val(TextBox1.Text & "")
 
-                Dim myDirInfo As New IO.DirectoryInfo("C:\toa\bmpimage\")
+                Dim myDirInfo As New IO.DirectoryInfo(ToaFolder("bmpimage"))
                 Dim myFileInfo As IO.FileInfo
 
                 ' This second pass lists the work folder. rec2 is the 1-based position among its
@@ -546,7 +546,7 @@ TAGEND1:
     '       ディレクトリ下の全てのファイルを削除'
     Public Sub DeleteFiles(ByVal pstrFolder As String)
         ' Deletes files only; subfolders and their contents are left.
-        Dim myDirInfo1 As New IO.DirectoryInfo(pstrFolder + "\")
+        Dim myDirInfo1 As New IO.DirectoryInfo(pstrFolder)
         Dim myFileInfo1 As IO.FileInfo
         For Each myFileInfo1 In myDirInfo1.GetFiles()
             IO.File.Delete(myFileInfo1.FullName)

@@ -58,7 +58,7 @@ Partial Public Class FrmMain
         ' Only indexes 1 and 2 are used: the padded name and its 8-character prefix.
         Dim astrSplit(10) As String
         ' The folder path is fixed. GetFiles throws if the folder does not exist.
-        Dim objDirectoryInfo As New DirectoryInfo("C:\toa\bmpimage\")
+        Dim objDirectoryInfo As New DirectoryInfo(ToaFolder("bmpimage"))
 
         Dim fInfo As System.IO.FileInfo
         ' The all-photos literal must equal the selection text exactly. Every other value,

@@ -62,7 +62,7 @@ Partial Public Class FrmMain
         ' Trial is set before any check, so a missing or unreadable file leaves "00".
         gstrLicense = "00"        'Trial
         Dim strRootFileName As String = "ParamRoot.dat"
-        Dim strRootFullPath = System.Windows.Forms.Application.StartupPath & "\" & strRootFileName
+        Dim strRootFullPath = System.Windows.Forms.Application.StartupPath & IO.Path.DirectorySeparatorChar & strRootFileName
 
         If IO.File.Exists(strRootFullPath) = False Then
             Exit Sub
@@ -117,12 +117,12 @@ Partial Public Class FrmMain
 
         If (Dlg.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
-            strFolderPath = Dlg.SelectedPath & "\" & FileDir & "\"
+            strFolderPath = Dlg.SelectedPath & IO.Path.DirectorySeparatorChar & FileDir & IO.Path.DirectorySeparatorChar
             System.IO.Directory.CreateDirectory(strFolderPath)
 
             ' GetFiles throws if this folder is absent. Button17 creates it before the tabs are
             ' first shown.
-            Dim dInfo As New System.IO.DirectoryInfo("c:\toa\tempimage\")
+            Dim dInfo As New System.IO.DirectoryInfo(ToaFolder("tempimage"))
             Dim fi As System.IO.FileInfo
 
             For Each fi In dInfo.GetFiles()
@@ -137,14 +137,14 @@ Partial Public Class FrmMain
 
     Private Sub Button17_Click(sender As System.Object, e As System.EventArgs) Handles Button17.Click
 
-        Dim dir1 As String = "C:\toa\tempimage"
+        Dim dir1 As String = ToaFolder("tempimage")
 
         ' The working folders are created on every click. This does nothing when they already
         ' exist.
-        Directory.CreateDirectory(dir1 & "\")
+        Directory.CreateDirectory(dir1)
 
-        dir1 = "C:\toa\resizeimage"
-        Directory.CreateDirectory(dir1 & "\")
+        dir1 = ToaFolder("resizeimage")
+        Directory.CreateDirectory(dir1)
 
 
         If Me.TabControl1.Visible = False Then

@@ -793,10 +793,75 @@ Partial Public Class FrmMain
                     g.DrawString("評価版です", New Font("ＭＳ Ｐゴシック", 36), Brushes.Magenta, 80, 236)
                 End If
         End Select
-        g.Dispose()
 
     End Sub
 
+
+    '-------------------------------------------------------------------------
+    ' 機能  :印刷枠(pic18～pic25) → サムネイル(pic10～pic17)表示
+    ' 備考　:DispPic6toPic3 と同じく、小さい方の縮率で左上に合わせ、評価版の文字を入れる
+    '-------------------------------------------------------------------------
+    Sub DispPic18toPic10()
+        Call DispPrintToThumb(PictureBox18, PictureBox10)
+    End Sub
+    Sub DispPic19toPic11()
+        Call DispPrintToThumb(PictureBox19, PictureBox11)
+    End Sub
+    Sub DispPic20toPic12()
+        Call DispPrintToThumb(PictureBox20, PictureBox12)
+    End Sub
+    Sub DispPic21toPic13()
+        Call DispPrintToThumb(PictureBox21, PictureBox13)
+    End Sub
+    Sub DispPic22toPic14()
+        Call DispPrintToThumb(PictureBox22, PictureBox14)
+    End Sub
+    Sub DispPic23toPic15()
+        Call DispPrintToThumb(PictureBox23, PictureBox15)
+    End Sub
+    Sub DispPic24toPic16()
+        Call DispPrintToThumb(PictureBox24, PictureBox16)
+    End Sub
+    Sub DispPic25toPic17()
+        Call DispPrintToThumb(PictureBox25, PictureBox17)
+    End Sub
+
+    Private Sub DispPrintToThumb(ByVal picPrint As PictureBox, ByVal picThumb As PictureBox)
+        Dim grphKeep As Graphics
+        Dim ratioWidth As Single
+        Dim ratioHeight As Single
+        Dim ratioTemp As Single
+
+        If picPrint.Image Is Nothing Then Return
+
+        ratioWidth = CSng(picThumb.Width / picPrint.Width)
+        ratioHeight = CSng(picThumb.Height / picPrint.Height)
+        ratioTemp = ratioWidth
+        If ratioWidth >= ratioHeight Then
+            ratioTemp = ratioHeight
+        End If
+
+        With picThumb
+            .SizeMode = PictureBoxSizeMode.StretchImage
+            .Image = New Bitmap(.Width, .Height)
+            grphKeep = Graphics.FromImage(.Image)
+            With grphKeep
+                .Clear(BackColor)
+                .ResetTransform()
+            End With
+            grphKeep.ScaleTransform(ratioTemp, ratioTemp)
+            grphKeep.DrawImage(picPrint.Image, 0, 0, picPrint.Width, picPrint.Height)
+
+            If gstrLicense = "00" Then
+                .Font = New Font("ＭＳ Ｐゴシック", 30)
+                grphKeep.DrawString("評価版です。", .Font, Brushes.GreenYellow, (picPrint.Width / 2) - 50, (picPrint.Height / 2) - 50)
+                grphKeep.DrawString("評価版です。", .Font, Brushes.GreenYellow, (picPrint.Width / 2) - 50, (picPrint.Height / 2) + 50)
+            End If
+            grphKeep.Dispose()
+            .Refresh()
+        End With
+
+    End Sub
 
     ''' <summary>
     ''' Clears the temporary image folder. Photos already copied into print slots are bitmaps held
@@ -804,7 +869,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
-        DeleteFiles("C:\meldaria\tempimage")
+        DeleteFiles(ToaFolder("tempimage"))
 
     End Sub
 

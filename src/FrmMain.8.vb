@@ -104,7 +104,7 @@ Partial Public Class FrmMain
         Dim myExt As String
         strMyArray(3) = ""
 
-        dir1 = New DirectoryInfo("C:\meldaria\bmpimage\")
+        dir1 = New DirectoryInfo(ToaFolder("bmpimage"))
         Select Case gstrSelectedDate
             Case Is = "全ての写真"
                 For Each fi As FileInfo In dir1.GetFiles
@@ -157,7 +157,7 @@ Partial Public Class FrmMain
                         If myResultFileMarch >= 1 Then
                             ' The prefix only goes down to the second. File.Copy does not
                             ' overwrite, so copying the same file twice within one second throws.
-                            Call System.IO.File.Copy(fi.FullName, "C:\meldaria\tempimage\" & Format(Now(), "yyyyMMddHHmmss") & "_" & strMyArray(4))
+                            Call System.IO.File.Copy(fi.FullName, ToaFolder("tempimage") & Format(Now(), "yyyyMMddHHmmss") & "_" & strMyArray(4))
 
                         End If
 
@@ -167,7 +167,7 @@ Partial Public Class FrmMain
         End If
 
         ' This counts every file in the folder, not only the ones copied now.
-        k = System.IO.Directory.GetFiles("C:\meldaria\tempimage\").Length
+        k = System.IO.Directory.GetFiles(ToaFolder("tempimage")).Length
 
         TextBox6.Text = k
 

@@ -600,9 +600,9 @@ Partial Public Class FrmMain
 
         ' This work folder is shared with Button19 and Button20. CreateDirectory does nothing when
         ' the folder already exists.
-        strDirectorySMALL = "C:\meldaria\resizeimage"
+        strDirectorySMALL = ToaFolder("resizeimage")
 
-        Directory.CreateDirectory(strDirectorySMALL & "\")
+        Directory.CreateDirectory(strDirectorySMALL)
 
         ' AutoSize must be on before any image loads, because DispPic2toPic26 takes PictureBox2's
         ' Width and Height as the picture's own size.
@@ -642,7 +642,7 @@ Partial Public Class FrmMain
                     ' and ".jpg". A later run that produces the same name overwrites the file.
                     ' Files left by an earlier, longer run remain, and Button20 copies them too
                     ' unless Button19 clears the folder first.
-                    Call DispPic2toPic26(strDirectorySMALL & "\Resize" & _
+                    Call DispPic2toPic26(strDirectorySMALL & "Resize" & _
                                 Format(iniSwiImage, "0000") & "_" & strFileAttr(2) & ".jpg")
 
                     iniSwiImage = iniSwiImage + 1
@@ -732,7 +732,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
-        Call DeleteFiles("C:\meldaria\resizeimage")
+        Call DeleteFiles(ToaFolder("resizeimage"))
     End Sub
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
@@ -763,11 +763,11 @@ Partial Public Class FrmMain
         & "保存先の下に" & sDirectoryINI & "のフォルダーを作成して保存します。"
         ' Cancelling the dialog copies nothing.
         If dialog.ShowDialog() = DialogResult.OK Then
-            mstrCopySaki = dialog.SelectedPath & "\" & sDirectoryINI & "\"
+            mstrCopySaki = dialog.SelectedPath & IO.Path.DirectorySeparatorChar & sDirectoryINI & IO.Path.DirectorySeparatorChar
 
             Directory.CreateDirectory(mstrCopySaki)
 
-            mstrDirectory = "c:\meldaria\resizeimage\"
+            mstrDirectory = ToaFolder("resizeimage")
 
             Dim myDirectoryInfo = New DirectoryInfo(mstrDirectory)
             ' Every file in the work folder is copied, not only JPEGs, and files of the same name

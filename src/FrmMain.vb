@@ -53,12 +53,12 @@ Partial Public Class FrmMain
                 Dim strFileName As String = .FileName
                 ' The folder is rebuilt from every piece but the last, keeping a trailing
                 ' backslash. A cancelled dialog or a name with no backslash leaves strWork empty.
-                Dim strToken() As String = strFileName.Split("\"c)
+                Dim strToken() As String = strFileName.Split(IO.Path.DirectorySeparatorChar)
 
                 Dim intToken As Integer
                 If strToken.GetLowerBound(0) < strToken.GetUpperBound(0) Then
                     For intToken = strToken.GetLowerBound(0) To strToken.GetUpperBound(0) - 1
-                        strWork = strWork & strToken(intToken) & "\"
+                        strWork = strWork & strToken(intToken) & IO.Path.DirectorySeparatorChar
                     Next
                 End If
             End If
@@ -137,16 +137,16 @@ Partial Public Class FrmMain
         gstrMode = "11"
 
         'フォルダー生成
-        strWork2 = "C:\toa\bmpimage"
+        strWork2 = ToaFolder("bmpimage")
         ' CreateDirectory does nothing if the folder already exists, so this is safe on every run.
-        System.IO.Directory.CreateDirectory(strWork2 & "\")
+        System.IO.Directory.CreateDirectory(strWork2)
 
         Dim strGetDir As String
         strGetDir = ""
         ' If the picture was picked from the working folder itself, its files are the album and
         ' must not be deleted. The loop below then also skips copying and date collection.
-        If strWork <> "C:\toa\bmpimage\" Then
-            DeleteFiles("C:\toa\bmpimage")
+        If strWork <> ToaFolder("bmpimage") Then
+            DeleteFiles(ToaFolder("bmpimage"))
         End If
 
         'アルバムフォルダー名 選択
@@ -198,7 +198,7 @@ Partial Public Class FrmMain
                 ' The match is case-sensitive, so a mixed-case extension such as ".Jpg" is
                 ' skipped.
                 Case ".bmp", ".jpg", ".png", ".BMP", ".JPG", ".PNG"
-                    If strWork <> "C:\toa\bmpimage\" Then
+                    If strWork <> ToaFolder("bmpimage") Then
 
                         'アルバムの日付を取得する
                         Dim s As DateTime = File.GetLastWriteTime(fi.FullName)
@@ -236,10 +236,10 @@ Partial Public Class FrmMain
                             fs2.Close()
 
                             ' The rescaled copy uses the same date-prefixed name as a plain copy.
-                            DispPic2toPic26(strWork2 & "\" & strDate(2) & "_" & fi.Name)
+                            DispPic2toPic26(strWork2 & strDate(2) & "_" & fi.Name)
 
                         Else
-                            File.Copy(fi.FullName, "C:\toa\bmpimage\" & strDate(2) & "_" & fi.Name, True)
+                            File.Copy(fi.FullName, ToaFolder("bmpimage") & strDate(2) & "_" & fi.Name, True)
 
                         End If
 
@@ -291,7 +291,7 @@ Partial Public Class FrmMain
         intI = CInt(Val(TextBox1.Text & ""))
 
         Dim dibmp As DirectoryInfo
-        dibmp = New DirectoryInfo("C:\toa\bmpimage\")
+        dibmp = New DirectoryInfo(ToaFolder("bmpimage"))
         Dim fibmp As FileInfo
         For Each fibmp In dibmp.GetFiles()
             Select Case fibmp.Extension

@@ -8,6 +8,19 @@ Module Module1
     Public gbiData() As Byte
     Public gAddByte() As Byte
     Public gstrPath As String
+    ''' <summary>
+    ''' 作業フォルダー toa の下のフォルダー（末尾に区切り文字付き）を作って返す。
+    ''' Windows は C:\toa、ドライブ文字の無い所はホームフォルダーの toa。
+    ''' </summary>
+    Public Function ToaFolder(ByVal strName As String) As String
+        Dim strRoot As String = "C:\toa"
+        If IO.Path.DirectorySeparatorChar <> "\"c Then
+            strRoot = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "toa")
+        End If
+        ToaFolder = IO.Path.Combine(strRoot, strName) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(ToaFolder)
+    End Function
+
     Public Structure TagType
         Public TagCode As String
         Public TagVR As String
