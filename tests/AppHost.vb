@@ -35,25 +35,33 @@ Public Module AppHost
         Return CType(Frm.Invoke(f), T)
     End Function
 
+    Public Function Ctl(Of T As Control)(ByVal strName As String) As T
+        Return CType(Ui(Function() Frm.Controls.Find(strName, True)(0)), T)
+    End Function
+
     ''' <summary>Raises a control's protected On… event method, as Windows would on input.</summary>
     Public Sub Raise(ByVal ctl As Control, ByVal strMethod As String, ByVal e As EventArgs)
         Ui(Sub() ctl.GetType().GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {e}))
     End Sub
 
     ''' <summary>
-    ''' Starts an action that opens a modal window, waits for that window and hands it to the test,
+    ''' Starts an action that opens modal windows, waits for each in turn and hands it to the test,
     ''' which closes it; then waits for the action to end.
     ''' </summary>
-    Public Sub UiModal(ByVal action As Action, ByVal onDialog As Action(Of Form))
+    Public Sub UiModal(ByVal action As Action, ByVal ParamArray onDialogs() As Action(Of Form))
         Dim ar As IAsyncResult = Frm.BeginInvoke(action)
         Dim dlg As Form = Nothing
-        For i As Integer = 1 To 100
-            dlg = Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot mfrm AndAlso f.Visible))
-            If dlg IsNot Nothing Then Exit For
-            Thread.Sleep(100)
+        For Each onDialog As Action(Of Form) In onDialogs
+            Dim last As Form = dlg
+            dlg = Nothing
+            For i As Integer = 1 To 100
+                dlg = Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot mfrm AndAlso f IsNot last AndAlso f.Visible))
+                If dlg IsNot Nothing Then Exit For
+                Thread.Sleep(100)
+            Next
+            Assert.NotNull(dlg)
+            Ui(Sub() onDialog(dlg))
         Next
-        Assert.NotNull(dlg)
-        Ui(Sub() onDialog(dlg))
         Frm.EndInvoke(ar)
     End Sub
 
