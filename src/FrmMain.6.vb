@@ -98,7 +98,12 @@ Partial Public Class FrmMain
     End Sub
     Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' The first link's data is opened with the shell's default handler.
-        System.Diagnostics.Process.Start(LinkLabel1.Links.Item(0).LinkData.ToString)
+        ' Mono's shell cannot open an address itself, so elsewhere than Windows it goes to xdg-open.
+        If IO.Path.DirectorySeparatorChar = "\"c Then
+            System.Diagnostics.Process.Start(LinkLabel1.Links.Item(0).LinkData.ToString)
+        Else
+            System.Diagnostics.Process.Start("xdg-open", LinkLabel1.Links.Item(0).LinkData.ToString)
+        End If
 
     End Sub
     Private Sub Button15_Click(sender As System.Object, e As System.EventArgs) Handles Button15.Click
