@@ -44,10 +44,7 @@ Public Class AlbumTests
         Raise(f.Button19, "OnClick", EventArgs.Empty)
         Ui(Sub() f.RadioButton9.Checked = True)
         Dim strMessage As String = ""
-        UiModal(Sub() Raise(f.Button18, "OnClick", EventArgs.Empty), Sub(dlg)
-                                                                          strMessage = DialogText(dlg)
-                                                                          dlg.Close()
-                                                                      End Sub)
+        UiModal(Sub() Raise(f.Button18, "OnClick", EventArgs.Empty), Sub(dlg) strMessage = CloseMessage(dlg))
         Assert.Contains("縮小変換が完了しました。", strMessage)
         Dim shrunk = IO.Directory.GetFiles(Global.EnjoyAlbum.ToaFolder("resizeimage"))
         Assert.Equal(6, shrunk.Length)

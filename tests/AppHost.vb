@@ -65,8 +65,8 @@ Public Module AppHost
         Frm.EndInvoke(ar)
     End Sub
 
-    ''' <summary>All the text that a window holds, a message box's message among it.</summary>
-    Public Function DialogText(ByVal dlg As Form) As String
+    ''' <summary>Closes a message box, handing back all the text it held, its message among it.</summary>
+    Public Function CloseMessage(ByVal dlg As Form) As String
         Dim strText As String = dlg.Text
         Dim t As Type = dlg.GetType()
         Do While t IsNot Nothing
@@ -75,6 +75,7 @@ Public Module AppHost
             Next
             t = t.BaseType
         Loop
+        dlg.Close()
         Return strText
     End Function
 

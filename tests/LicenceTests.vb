@@ -6,10 +6,7 @@ Public Class LicenceTests
     Public Sub AWrongCodeIsRefusedAndTheProgramStaysATrial()
         Ui(Sub() f.TextBox5.Text = "wrong-code")
         Dim strMessage As String = ""
-        UiModal(Sub() Raise(f.Button9, "OnClick", EventArgs.Empty), Sub(dlg)
-                                                                         strMessage = DialogText(dlg)
-                                                                         dlg.Close()
-                                                                     End Sub)
+        UiModal(Sub() Raise(f.Button9, "OnClick", EventArgs.Empty), Sub(dlg) strMessage = CloseMessage(dlg))
         Assert.Contains("ライセンスコードが違います。", strMessage)
         Assert.False(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "ParamRoot.dat")))
         Assert.Equal("00", f.gstrLicense)

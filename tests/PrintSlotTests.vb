@@ -34,10 +34,7 @@ Public Class PrintSlotTests
         Ui(Sub() f.RadioButton2.Checked = True)
         For Each d In {Tuple.Create(New Rectangle(100, 100, 5, 100), "範囲指定が小さいです。"), Tuple.Create(New Rectangle(300, 200, -200, -100), "左上から右下に範囲指定して下さい")}
             Dim strMessage As String = ""
-            UiModal(Sub() Drag(d.Item1.Left, d.Item1.Top, d.Item1.Right, d.Item1.Bottom), Sub(dlg)
-                                                                                                        strMessage = DialogText(dlg)
-                                                                                                        dlg.Close()
-                                                                                                    End Sub)
+            UiModal(Sub() Drag(d.Item1.Left, d.Item1.Top, d.Item1.Right, d.Item1.Bottom), Sub(dlg) strMessage = CloseMessage(dlg))
             Assert.Contains(d.Item2, strMessage)
         Next
         Assert.Null(Ui(Function() f.PictureBox18.Image))

@@ -69,10 +69,7 @@ Public Class PrintTests
         Assert.Null(PrintPreview(10, Sub(dlg) ChoosePrinter(dlg, "PDF", "キャンセル")))
         Dim strMessage As String = ""
         Assert.Null(PrintPreview(13, Sub(dlg) dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick(),
-                                 Sub(dlg)
-                                     strMessage = DialogText(dlg)
-                                     dlg.Close()
-                                 End Sub))
+                                 Sub(dlg) strMessage = CloseMessage(dlg)))
         Assert.Contains("プリンターを選択して下さい。", strMessage)
     End Sub
 End Class
