@@ -1333,9 +1333,6 @@ Partial Class FrmMain
         Me.PictureBox25.Size = New System.Drawing.Size(100, 75)
         Me.PictureBox25.TabIndex = 104
         '
-        'PrintDocument1
-        '
-        '
         'FrmMain
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
