@@ -6,6 +6,11 @@ Public Class PrintSlotTests
         Return Ctl(Of PictureBox)("PictureBox" & n)
     End Function
 
+    ''' <summary>The thumbnails 10-17 and the print slots 18-25, as they hold their pictures now.</summary>
+    Private Function SlotImages() As Image()
+        Return Ui(Function() Enumerable.Range(10, 16).Select(Function(n) Slot(n).Image).ToArray())
+    End Function
+
     Private Sub Drag(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
         Raise(f.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x1, y1, 0))
         Raise(f.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x2, y2, 0))
@@ -48,14 +53,14 @@ Public Class PrintSlotTests
         For i As Integer = 1 To 8
             Drag(100, 100, 300, 200)
         Next
-        Dim filled = Ui(Function() Enumerable.Range(10, 16).Select(Function(n) Slot(n).Image).ToArray())
+        Dim filled = SlotImages()
         Assert.DoesNotContain(Nothing, filled)
         Drag(100, 100, 300, 200)
-        Assert.Equal(filled, Ui(Function() Enumerable.Range(10, 16).Select(Function(n) Slot(n).Image).ToArray()))
+        Assert.Equal(filled, SlotImages())
         Raise(f.PictureBox12, "OnClick", EventArgs.Empty)
         Assert.Equal({True, False, True, True, False, True}, Ui(Function() {11, 12, 13, 19, 20, 21}.Select(Function(n) Slot(n).Image IsNot Nothing).ToArray()))
         Raise(f.Button14, "OnClick", EventArgs.Empty)
-        Assert.All(Ui(Function() Enumerable.Range(10, 16).Select(Function(n) Slot(n).Image).ToArray()), Sub(img) Assert.Null(img))
+        Assert.All(SlotImages(), Sub(img) Assert.Null(img))
         Ui(Sub() f.RadioButton1.Checked = True)
     End Sub
 End Class
