@@ -475,6 +475,12 @@ TAGEND1:
 
     End Sub
 
+    '拡大表示をクリックしたとき'
+    Private Sub PictureBox9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+        ' While CheckBox2 is checked no release hides the enlarged view, so a click on it closes it.
+        PictureBox9.Visible = False
+    End Sub
+
     '       MouseWheelイベントハンドラー'
     Private Sub PictureBox1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseWheel
 

@@ -49,4 +49,16 @@ Public Class ViewTests
         Ui(Sub() f.CheckBox2.Checked = True)
         Ui(Sub() f.RadioButton1.Checked = True)
     End Sub
+
+    <Fact>
+    Public Sub AKeptEnlargedViewStaysAfterTheReleaseAndAClickOnItClosesIt()
+        LoadAlbum()
+        Assert.True(Ui(Function() f.CheckBox2.Checked))
+        Raise(f.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0))
+        Assert.True(Ui(Function() f.PictureBox9.Visible))
+        Raise(f.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0))
+        Assert.True(Ui(Function() f.PictureBox9.Visible))
+        Raise(f.PictureBox9, "OnClick", EventArgs.Empty)
+        Assert.False(Ui(Function() f.PictureBox9.Visible))
+    End Sub
 End Class
