@@ -573,7 +573,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Public Sub DispOneImagePic59(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         ' VB Len returns 0 for Nothing as well as for an empty string. In both cases the method
         ' returns early and the box keeps whatever image it already had.
@@ -582,360 +582,331 @@ Partial Public Class FrmMain
         End If
         ' With AutoSize the box takes the image's own pixel size instead of any grid cell size.
         PictureBox59.SizeMode = PictureBoxSizeMode.AutoSize
-        ' FileMode.Open throws if the file does not exist. Because no FileAccess argument is
-        ' passed, the file is opened for both reading and writing. There is no Try block, so
-        ' errors from opening or decoding go to the caller.
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        ' ReadAllBytes throws if the file does not exist. It opens the file for reading only and
+        ' closes it before decoding; the image keeps the memory stream, which GDI+ needs for the
+        ' image's lifetime. There is no Try block, so errors from reading or decoding go to the
+        ' caller.
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox59.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic60(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox60.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox60.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic61(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox61.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox61.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic62(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox62.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox62.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic63(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox63.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox63.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic64(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox64.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox64.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic65(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox65.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox65.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic66(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox66.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox66.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic67(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox67.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox67.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic68(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox68.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox68.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic69(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox69.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox69.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic70(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox70.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox70.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic71(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox71.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox71.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic72(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox72.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox72.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic73(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox73.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox73.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic74(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox74.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox74.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic75(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox75.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox75.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic76(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox76.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox76.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic77(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox77.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox77.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic78(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox78.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox78.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic79(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox79.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox79.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic80(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox80.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox80.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic81(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox81.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox81.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic82(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox82.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox82.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic83(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox83.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox83.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic84(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox84.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox84.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic85(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox85.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox85.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic86(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox86.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox86.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic87(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox87.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox87.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
     Public Sub DispOneImagePic88(ByVal pfileName As String)
         Dim filename As String
-        Dim fs As IO.FileStream
+        Dim fs As IO.MemoryStream
         filename = pfileName
         If VB.Len(filename) = 0 Then
             Exit Sub
         End If
         PictureBox88.SizeMode = PictureBoxSizeMode.AutoSize
-        fs = New IO.FileStream(filename, System.IO.FileMode.Open)
+        fs = New IO.MemoryStream(IO.File.ReadAllBytes(filename))
         PictureBox88.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
     End Sub
 
 End Class

@@ -81,13 +81,13 @@ Partial Public Class FrmMain
             .SizeMode = PictureBoxSizeMode.AutoSize
 
             '新しい方法 ----- 170608
-            Dim f As New System.IO.FileStream(pfileName, FileMode.Open, FileAccess.Read) '※１
+            Dim f As New System.IO.MemoryStream(File.ReadAllBytes(pfileName)) '※１
             ' AutoSize above makes the box take the image's pixel size, so its Width and Height
             ' match the picture after this assignment. A missing or unreadable file throws from
-            ' the stream or the decoder, and nothing here catches it.
+            ' the read or the decoder, and nothing here catches it.
             .Image = Image.FromStream(f) '※２
-            ' Closing right after decoding means this method keeps no handle on the file.
-            f.Close()           '※３
+            ' ReadAllBytes has already closed the file, so this method keeps no handle on it. The
+            ' memory stream stays open, as GDI+ needs it for the image's lifetime.
         End With
     End Sub
     '*******************************************************************************
@@ -108,13 +108,12 @@ Partial Public Class FrmMain
             .SizeMode = PictureBoxSizeMode.AutoSize
 
             '新しい方法 ----- 170608
-            Dim f As New System.IO.FileStream(pfileName, FileMode.Open, FileAccess.Read) '※１
+            Dim f As New System.IO.MemoryStream(File.ReadAllBytes(pfileName)) '※１
             ' With AutoSize set, the box takes the picture's pixel size. A missing or unreadable
             ' file throws here uncaught.
             .Image = Image.FromStream(f) '※２
-            ' The stream is closed straight after decoding, so no file handle is kept by this
-            ' method.
-            f.Close()           '※３
+            ' The file is closed by ReadAllBytes before decoding, so no file handle is kept by this
+            ' method; the memory stream stays open for the image's lifetime.
         End With
     End Sub
     '*******************************************************************************

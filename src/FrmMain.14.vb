@@ -202,6 +202,7 @@ Partial Public Class FrmMain
 
             ' The Graphics object is released on every move and created anew on the next one.
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
 
@@ -309,6 +310,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -404,6 +406,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -499,6 +502,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -594,6 +598,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -689,6 +694,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -784,6 +790,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -879,6 +886,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -974,6 +982,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -1071,6 +1080,7 @@ Partial Public Class FrmMain
             End If
 
             g.Dispose()
+            myPen.Dispose()
         End If
     End Sub
 

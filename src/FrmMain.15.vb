@@ -98,6 +98,7 @@ Partial Public Class FrmMain
 
             ' MouseMove fires many times per drag, so the Graphics is released on every move.
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -166,6 +167,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -227,6 +229,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -288,6 +291,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -349,6 +353,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -410,6 +415,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -471,6 +477,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
 
     End Sub
@@ -534,6 +541,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -595,6 +603,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 
@@ -656,6 +665,7 @@ Partial Public Class FrmMain
             End If
 
             objGra.Dispose()
+            pn.Dispose()
         End If
     End Sub
 

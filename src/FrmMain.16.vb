@@ -76,6 +76,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -174,6 +175,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -258,6 +260,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -340,6 +343,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -422,6 +426,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -504,6 +509,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -586,6 +592,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -668,6 +675,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -750,6 +758,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -832,6 +841,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 
@@ -914,6 +924,7 @@ Partial Public Class FrmMain
                 objG.DrawRectangle(myPen1, gintDspXposStart, gintDspYposStart, e.X - gintDspXposStart, intTemp)
             End If
             objG.Dispose()
+            myPen1.Dispose()
         End If
     End Sub
 

@@ -103,6 +103,7 @@ Partial Public Class FrmMain
             ' The Graphics object from CreateGraphics must be disposed on every move, because
             ' MouseMove fires many times per drag.
             g.Dispose()
+            pen.Dispose()
         End If
     End Sub
 

@@ -226,9 +226,8 @@ Partial Public Class FrmMain
                             If pwid >= 1000 Then
                                 PictureBox2.Image?.Dispose()
                                 PictureBox2.Image = Nothing
-                                Dim fst As New System.IO.FileStream(myFileInfo1.FullName, System.IO.FileMode.Open)
+                                Dim fst As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(myFileInfo1.FullName))
                                 PictureBox2.Image = System.Drawing.Image.FromStream(fst)
-                                fst.Close()
                                 DispPic2toPic26(pstrFolder & pstrData(2) & "_" & myFileInfo1.Name)
 
                             Else
@@ -433,6 +432,7 @@ TAGEND1:
 
                     'リソースを解放する'
                     g.Dispose()
+                    p.Dispose()
                 End If
 
             End If

@@ -391,10 +391,10 @@ Partial Public Class FrmMain
         ' PictureBox7 and PictureBox8 below follow the same rule for DispPic7toPic4 and
         ' DispPic8toPic5.
         PictureBox6.SizeMode = PictureBoxSizeMode.AutoSize
-        ' A missing or unreadable file throws from this constructor, and nothing here catches it.
-        Dim Fs As New System.IO.FileStream(strFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        ' A missing or unreadable file throws from ReadAllBytes, and nothing here catches it. The
+        ' image keeps the memory stream, which GDI+ needs for the image's lifetime.
+        Dim Fs As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(strFile))
         PictureBox6.Image = System.Drawing.Image.FromStream(Fs)
-        Fs.Close()
 
     End Sub
 
@@ -412,9 +412,8 @@ Partial Public Class FrmMain
         ' AutoSize makes the box size equal the picture size, which DispPic7toPic4 reads as the
         ' source size.
         PictureBox7.SizeMode = PictureBoxSizeMode.AutoSize
-        Dim Fs As New System.IO.FileStream(strFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        Dim Fs As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(strFile))
         PictureBox7.Image = System.Drawing.Image.FromStream(Fs)
-        Fs.Close()
 
     End Sub
 
@@ -432,9 +431,8 @@ Partial Public Class FrmMain
         ' AutoSize makes the box size equal the picture size, which DispPic8toPic5 reads as the
         ' source size.
         PictureBox8.SizeMode = PictureBoxSizeMode.AutoSize
-        Dim Fs As New System.IO.FileStream(strFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        Dim Fs As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(strFile))
         PictureBox8.Image = System.Drawing.Image.FromStream(Fs)
-        Fs.Close()
 
     End Sub
     '-------------------------------------------------------------------------
@@ -781,6 +779,7 @@ Partial Public Class FrmMain
                 End If
 
                 objGraphic.Dispose()
+                objPen.Dispose()
             End If
         End If
 
@@ -937,6 +936,7 @@ Partial Public Class FrmMain
                 End If
 
                 objGraphic.Dispose()
+                objPen.Dispose()
             End If
         End If
 
@@ -1093,6 +1093,7 @@ Partial Public Class FrmMain
                 End If
 
                 objGraphic.Dispose()
+                objPen.Dispose()
             End If
         End If
 

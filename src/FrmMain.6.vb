@@ -290,6 +290,9 @@ Partial Public Class FrmMain
         ' orientation are set again on every job.
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
+        For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
+            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+        Next
         ' All layouts print in portrait orientation.
         PrintDocument1.DefaultPageSettings.Landscape = False
 
@@ -314,6 +317,9 @@ Partial Public Class FrmMain
         gstrPrintKomaCnt = "03"
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
+        For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
+            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+        Next
         PrintDocument1.DefaultPageSettings.Landscape = False
 
         PrintDocument1.Print()
@@ -336,6 +342,9 @@ Partial Public Class FrmMain
         gstrPrintKomaCnt = "08"               'Panorama
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
+        For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
+            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+        Next
         PrintDocument1.DefaultPageSettings.Landscape = False
 
         PrintDocument1.Print()

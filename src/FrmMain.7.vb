@@ -496,6 +496,8 @@ Partial Public Class FrmMain
 
             Exit Sub
         End If
+        ' All eight slots are full, so the copy goes nowhere.
+        picNew1.Dispose()
 
     End Sub
 
@@ -793,6 +795,8 @@ Partial Public Class FrmMain
                     g.DrawString("評価版です", New Font("ＭＳ Ｐゴシック", 36), Brushes.Magenta, 80, 236)
                 End If
         End Select
+        myPen.Dispose()
+        myFont.Dispose()
 
     End Sub
 

@@ -537,6 +537,8 @@ Partial Public Class FrmMain
             mgraG10.Dispose()
             DispPic25toPic17()
         Else
+            ' All eight slots are full, so the copy goes nowhere.
+            mbmpB8.Dispose()
             Exit Sub
         End If
 
@@ -546,7 +548,7 @@ Partial Public Class FrmMain
         Dim strDirectorySMALL As String
         Dim myDirectoryInfo As DirectoryInfo
         Dim fil_info As FileInfo
-        Dim fs As FileStream
+        Dim fs As MemoryStream
         Dim iniSwiImage As Integer
         Dim dtmaxWrite As Date
         Dim strFileAttr(10) As String
@@ -633,9 +635,8 @@ Partial Public Class FrmMain
                     dtmaxWrite = System.IO.File.GetLastWriteTime(fil_info.FullName)
                     strFileAttr(2) = Format(dtmaxWrite, "yyyyMMdd")
 
-                    fs = New FileStream(fil_info.FullName, FileMode.Open)
+                    fs = New MemoryStream(File.ReadAllBytes(fil_info.FullName))
                     PictureBox2.Image = System.Drawing.Image.FromStream(fs)
-                    fs.Close()
 
                     ' The output name is "Resize", a 4-digit counter, "_" and the last-write date
                     ' as yyyyMMdd, so the third picture becomes Resize0003_ followed by its date
@@ -717,6 +718,7 @@ Partial Public Class FrmMain
             ' and height.
             mgraG14.ScaleTransform(msngXratio, msngXratio)
             mgraG14.DrawImage(PictureBox2.Image, 0, 0, PictureBox2.Width, PictureBox2.Height)
+            mgraG14.Dispose()
             .Refresh()
         End With
 

@@ -230,10 +230,9 @@ Partial Public Class FrmMain
                                 End If
                             End With
 
-                            Dim fs2 As New System.IO.FileStream(fi.FullName, System.IO.FileMode.Open)
+                            Dim fs2 As New System.IO.MemoryStream(File.ReadAllBytes(fi.FullName))
 
                             PictureBox2.Image = Image.FromStream(fs2)
-                            fs2.Close()
 
                             ' The rescaled copy uses the same date-prefixed name as a plain copy.
                             DispPic2toPic26(strWork2 & strDate(2) & "_" & fi.Name)
@@ -364,11 +363,10 @@ Partial Public Class FrmMain
 
         PictureBox2.SizeMode = PictureBoxSizeMode.AutoSize
 
-        Dim fs As New System.IO.FileStream( _
-strWork, System.IO.FileMode.Open)
+        Dim fs As New System.IO.MemoryStream( _
+File.ReadAllBytes(strWork))
 
         PictureBox2.Image = Image.FromStream(fs)
-        fs.Close()
 
     End Sub
 

@@ -378,8 +378,11 @@ Module Module1
         gbiData(5) = Int((dbyte - gbiData(7) * 256 * 256 * 256 - gbiData(6) * 256 * 256) / 256)
         gbiData(4) = dbyte Mod 256
         If dbyte > 0 Then
+            ' The data is copied as the Shift-JIS bytes that LenB counted, so a double-byte
+            ' character fills two of them.
+            Dim Bin() As Byte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(strData)
             For i = 1 To dbyte
-                gbiData(7 + i) = Asc(Mid(strData, i, 1))
+                gbiData(7 + i) = Bin(i - 1)
             Next
         End If
     End Sub
@@ -423,8 +426,11 @@ Module Module1
         gbiData(6) = Int((dbyte - gbiData(4) * 256 * 256 * 256 - gbiData(5) * 256 * 256) / 256)
         gbiData(7) = dbyte Mod 256
         If dbyte > 0 Then
+            ' The data is copied as the Shift-JIS bytes that LenB counted, so a double-byte
+            ' character fills two of them.
+            Dim Bin() As Byte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(strData)
             For i = 1 To dbyte
-                gbiData(7 + i) = Asc(Mid(strData, i, 1))
+                gbiData(7 + i) = Bin(i - 1)
             Next
         End If
     End Sub

@@ -244,6 +244,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' Turning after the notice keeps the notice aligned with the picture. Reassigning the
             ' same bitmap makes the box show the turned result.
@@ -359,6 +360,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Any value other than "R90" or
             ' "L90" leaves the bitmap as drawn.
@@ -468,6 +470,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -578,6 +581,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -688,6 +692,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -798,6 +803,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -910,6 +916,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1019,6 +1026,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1128,6 +1136,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1235,6 +1244,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1346,6 +1356,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1455,6 +1466,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1564,6 +1576,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1673,6 +1686,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1781,6 +1795,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1890,6 +1905,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -1998,6 +2014,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2106,6 +2123,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2214,6 +2232,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2322,6 +2341,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2430,6 +2450,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2538,6 +2559,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2646,6 +2668,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2754,6 +2777,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2864,6 +2888,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -2972,6 +2997,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3079,6 +3105,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3185,6 +3212,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3291,6 +3319,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3397,6 +3426,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3503,6 +3533,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3609,6 +3640,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3715,6 +3747,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3821,6 +3854,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.
@@ -3927,6 +3961,7 @@ Module Module2
                 '更新 --- 追加(060724)
                 .Image = .Image
             End If
+            gra.Dispose()
 
             ' The turn comes after the notice so both turn together. Values other than "R90" or
             ' "L90" leave the bitmap as drawn.

@@ -4,10 +4,22 @@ Public Class AlbumTests
 
     <Fact>
     Public Sub DroppingAPictureLoadsItsFolderAsTheAlbum()
-        LoadAlbum()
+        LoadAlbum(True)
         Dim names = New IO.DirectoryInfo(Global.EnjoyAlbum.ToaFolder("bmpimage")).GetFiles().Select(Function(fi) fi.Name).OrderBy(Function(s) s).ToArray()
         Assert.Equal(New String() {"20261201_p1.png", "20261201_p2.png", "20261201_p3.png", "20261202_p4.png", "20261202_p5.png", "20261202_p6.png"}, names)
         Assert.Equal(New String() {"全ての写真", "2026/12/01", "2026/12/02"}, Ui(Function() f.ComboBox1.Items.Cast(Of String).OrderBy(Function(s) s.Length > 5).ThenBy(Function(s) s).ToArray()))
+        Assert.Equal("6", Ui(Function() f.TextBox2.Text))
+        Assert.Equal(AlbumOrder()(0), PictureNo(f.PictureBox1))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAPhotoByTheDialogLoadsItsFolderAsTheAlbum()
+        Dim strDir As String = LoadAlbum()
+        WhileOpenElsewhere(strDir, Sub() UiModal(Sub() Raise(f.Button2, "OnClick", EventArgs.Empty), Sub(dlg)
+                                                                                                       dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = IO.Path.Combine(strDir, "p3.png")
+                                                                                                       dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                                                                   End Sub))
+        Assert.Equal(6, AlbumOrder().Length)
         Assert.Equal("6", Ui(Function() f.TextBox2.Text))
         Assert.Equal(AlbumOrder()(0), PictureNo(f.PictureBox1))
     End Sub
@@ -40,11 +52,11 @@ Public Class AlbumTests
 
     <Fact>
     Public Sub ShrinkingWritesJpegsOfTheChosenSize()
-        LoadAlbum()
+        Dim strDir As String = LoadAlbum()
         Raise(f.Button19, "OnClick", EventArgs.Empty)
         Ui(Sub() f.RadioButton9.Checked = True)
         Dim strMessage As String = ""
-        UiModal(Sub() Raise(f.Button18, "OnClick", EventArgs.Empty), Sub(dlg) strMessage = CloseMessage(dlg))
+        WhileOpenElsewhere(strDir, Sub() UiModal(Sub() Raise(f.Button18, "OnClick", EventArgs.Empty), Sub(dlg) strMessage = CloseMessage(dlg)))
         Assert.Contains("縮小変換が完了しました。", strMessage)
         Dim shrunk = IO.Directory.GetFiles(Global.EnjoyAlbum.ToaFolder("resizeimage"))
         Assert.Equal(6, shrunk.Length)

@@ -81,9 +81,10 @@ Public Module AppHost
 
     ''' <summary>
     ''' Makes a folder of six small pictures, p1 to p6 in colours of their own, p1-p3 last written
-    ''' on one day and p4-p6 on the next, and drops p1 on PictureBox1 as the user would.
+    ''' on one day and p4-p6 on the next, and drops p1 on PictureBox1 as the user would; with
+    ''' blnOpenElsewhere, while they are open for reading elsewhere.
     ''' </summary>
-    Public Function LoadAlbum() As String
+    Public Function LoadAlbum(Optional ByVal blnOpenElsewhere As Boolean = False) As String
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "album" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(strDir)
         For i As Integer = 1 To 6
@@ -97,9 +98,20 @@ Public Module AppHost
             IO.File.SetLastWriteTime(strFile, New DateTime(2026, 12, If(i <= 3, 1, 2), 10, 0, 0))
         Next
         Dim data As New DataObject(DataFormats.FileDrop, New String() {IO.Path.Combine(strDir, "p1.png")})
-        Raise(Frm.PictureBox1, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Dim drop As Action = Sub() Raise(Frm.PictureBox1, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        If blnOpenElsewhere Then WhileOpenElsewhere(strDir, drop) Else drop()
         Return strDir
     End Function
+
+    ''' <summary>Runs an action while every file of a folder is open for reading elsewhere, as a viewer holds it.</summary>
+    Public Sub WhileOpenElsewhere(ByVal strDir As String, ByVal action As Action)
+        Dim held = IO.Directory.GetFiles(strDir).Select(AddressOf IO.File.OpenRead).ToArray()
+        Try
+            action()
+        Finally
+            Array.ForEach(held, Sub(s) s.Dispose())
+        End Try
+    End Sub
 
     Public Function PictureColor(ByVal i As Integer) As Color
         Return {Color.Red, Color.Lime, Color.Blue, Color.Yellow, Color.Magenta, Color.Cyan}(i - 1)

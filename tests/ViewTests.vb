@@ -20,7 +20,7 @@ Public Class ViewTests
         Assert.Equal(intSide, Ui(Function() shown.Select(Function(p) p.Left).Distinct().Count()))
         Assert.Equal(intSide, Ui(Function() shown.Select(Function(p) p.Top).Distinct().Count()))
         Assert.Equal(New Point(146, 3), Ui(Function() New Point(shown.Min(Function(p) p.Left), shown.Min(Function(p) p.Top))))
-        Ui(Sub() f.Button3.PerformClick())
+        WhileOpenElsewhere(Global.EnjoyAlbum.ToaFolder("bmpimage"), Sub() Ui(Sub() f.Button3.PerformClick()))
         Dim inReadingOrder = Ui(Function() shown.OrderBy(Function(p) p.Top).ThenBy(Function(p) p.Left).ToArray())
         Assert.Equal(AlbumOrder().Concat(Enumerable.Repeat(0, 30)).Take(intSide * intSide).ToArray(), inReadingOrder.Select(Function(p) PictureNo(p)).ToArray())
     End Sub
