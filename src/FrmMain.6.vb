@@ -290,8 +290,9 @@ Partial Public Class FrmMain
         ' orientation are set again on every job.
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
+        ' Mono lists the printer's papers by name with the kind Custom, so the name is matched too.
         For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
-            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+            If ps.Kind = pkSize OrElse ps.PaperName = pkSize.ToString() Then PrintDocument1.DefaultPageSettings.PaperSize = ps
         Next
         ' All layouts print in portrait orientation.
         PrintDocument1.DefaultPageSettings.Landscape = False
@@ -318,7 +319,7 @@ Partial Public Class FrmMain
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
         For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
-            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+            If ps.Kind = pkSize OrElse ps.PaperName = pkSize.ToString() Then PrintDocument1.DefaultPageSettings.PaperSize = ps
         Next
         PrintDocument1.DefaultPageSettings.Landscape = False
 
@@ -343,7 +344,7 @@ Partial Public Class FrmMain
         PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
         pkSize = PaperKind.A4
         For Each ps As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
-            If ps.Kind = pkSize Then PrintDocument1.DefaultPageSettings.PaperSize = ps
+            If ps.Kind = pkSize OrElse ps.PaperName = pkSize.ToString() Then PrintDocument1.DefaultPageSettings.PaperSize = ps
         Next
         PrintDocument1.DefaultPageSettings.Landscape = False
 
