@@ -554,6 +554,9 @@ Partial Public Class FrmMain
         Dim strFileAttr(10) As String
         Dim mintWpixel, mintHPixel As Integer
 
+        ' Before any album is loaded there is no folder to shrink.
+        If Len(gstrOrigPath) = 0 Then Exit Sub
+
         ' If none of RadioButton3 to RadioButton10 is checked, both sizes stay 0, and New Bitmap
         ' in DispPic2toPic26 throws on a zero size. Every choice is 4:3, for example 800 by 600.
         If RadioButton3.Checked = True Then
@@ -611,6 +614,11 @@ Partial Public Class FrmMain
         With PictureBox2
             .SizeMode = PictureBoxSizeMode.AutoSize
         End With
+        ' The loop loads every photo into PictureBox2 and DispPic2toPic26 sets gsngRatioP1, so the
+        ' photo shown and its ratio are kept aside and put back after the loop.
+        Dim imgShown As Image = PictureBox2.Image
+        Dim sngRatioShown As Single = gsngRatioP1
+        PictureBox2.Image = Nothing
 
         iniSwiImage = 1
         Label2.Text = "縮小枚数"
@@ -656,6 +664,9 @@ Partial Public Class FrmMain
                     Application.DoEvents()
             End Select
         Next
+        PictureBox2.Image?.Dispose()
+        PictureBox2.Image = imgShown
+        gsngRatioP1 = sngRatioShown
 
         Label2.Text = "表示No"
 

@@ -52,12 +52,18 @@ Public Class AlbumTests
 
     <Fact>
     Public Sub ShrinkingWritesJpegsOfTheChosenSize()
+        ' As at start, before any album is loaded: the shrink does nothing.
+        f.GetType().GetField("gstrOrigPath", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, Nothing)
+        Raise(f.Button18, "OnClick", EventArgs.Empty)
         Dim strDir As String = LoadAlbum()
         Raise(f.Button19, "OnClick", EventArgs.Empty)
         Ui(Sub() f.RadioButton9.Checked = True)
         Dim strMessage As String = ""
         WhileOpenElsewhere(strDir, Sub() UiModal(Sub() Raise(f.Button18, "OnClick", EventArgs.Empty), Sub(dlg) strMessage = CloseMessage(dlg)))
         Assert.Contains("縮小変換が完了しました。", strMessage)
+        Raise(f.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0))
+        Assert.Equal(AlbumOrder()(0), PictureNo(f.PictureBox9))
+        Raise(f.PictureBox9, "OnClick", EventArgs.Empty)
         Dim shrunk = IO.Directory.GetFiles(Global.EnjoyAlbum.ToaFolder("resizeimage"))
         Assert.Equal(6, shrunk.Length)
         Using img As Image = Image.FromFile(shrunk(0))
