@@ -632,7 +632,7 @@ Partial Public Class FrmMain
                 Case ".bmp", ".jpg", ".png", ".BMP", ".JPG", ".PNG"
 
                     ' The previous picture is released before the next one loads, so only one
-                    ' decoded photo is held at a time.
+                    ' decoded photo is held at a time besides the one kept aside above.
                     With PictureBox2
                         If Not (.Image Is Nothing) Then
                             .Image.Dispose()
