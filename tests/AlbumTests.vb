@@ -15,10 +15,11 @@ Public Class AlbumTests
     <Fact>
     Public Sub OpeningAPhotoByTheDialogLoadsItsFolderAsTheAlbum()
         Dim strDir As String = LoadAlbum()
-        WhileOpenElsewhere(strDir, Sub() UiModal(Sub() Raise(f.Button2, "OnClick", EventArgs.Empty), Sub(dlg)
-                                                                                                       dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = IO.Path.Combine(strDir, "p3.png")
-                                                                                                       dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                                                                                                   End Sub))
+        Dim chooseP3 As Action(Of Form) = Sub(dlg)
+                                              dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = IO.Path.Combine(strDir, "p3.png")
+                                              dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                          End Sub
+        WhileOpenElsewhere(strDir, Sub() UiModal(Sub() Raise(f.Button2, "OnClick", EventArgs.Empty), chooseP3))
         Assert.Equal(6, AlbumOrder().Length)
         Assert.Equal("6", Ui(Function() f.TextBox2.Text))
         Assert.Equal(AlbumOrder()(0), PictureNo(f.PictureBox1))
