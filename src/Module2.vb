@@ -76,6 +76,7 @@ Module Module2
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
             ' Each call draws into a fresh bitmap of the preview size, so nothing from the
             ' previous picture remains on it.
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -215,6 +216,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -329,6 +331,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -443,6 +446,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -554,6 +558,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -665,6 +670,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -776,6 +782,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -889,6 +896,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -999,6 +1007,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1109,6 +1118,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1217,6 +1227,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1329,6 +1340,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1439,6 +1451,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1549,6 +1562,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1659,6 +1673,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1768,6 +1783,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1878,6 +1894,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -1987,6 +2004,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2096,6 +2114,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2205,6 +2224,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2314,6 +2334,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2423,6 +2444,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2532,6 +2554,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2641,6 +2664,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2750,6 +2774,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2861,6 +2886,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -2970,6 +2996,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3078,6 +3105,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3185,6 +3213,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3292,6 +3321,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3399,6 +3429,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3506,6 +3537,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3613,6 +3645,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3720,6 +3753,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3827,6 +3861,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
@@ -3934,6 +3969,7 @@ Module Module2
 
         With FrmMain.PictureBox9
             .SizeMode = PictureBoxSizeMode.StretchImage  '画像を拡大・縮小する
+            If .Image IsNot Nothing Then .Image.Dispose() ' 前の表示用ﾋﾞｯﾄﾏｯﾌﾟを解放
             .Image = New Bitmap(.Width, .Height)
             gra = Graphics.FromImage(.Image) ' 描画用ｸﾞﾗﾌｨｯｸｵﾌﾞｼﾞｪｸﾄをPictureBox9の画像から作成
             With gra
