@@ -46,77 +46,77 @@ Partial Public Class FrmMain
         PictureBox58.Visible = False  'DispImage40toPic58
 
 
-        Dim hhh As Integer
-        Dim www As Integer
+        Dim lineH As Integer
+        Dim lineW As Integer
 
         ' The cell size is the form size less fixed margins, split three ways. The Double quotient
         ' is rounded into the Integer, so the cells can miss the area by a pixel. A
         ' 1060-pixel-wide form gives 300-pixel cells at Left 146, 446 and 746. A width of 1061
         ' gives 300.33, which also rounds to 300.
-        www = (Me.Width - 160) / 3
-        hhh = (Me.Height - 42) / 3
+        lineW = (Me.Width - 160) / 3
+        lineH = (Me.Height - 42) / 3
 
         ' PictureBox1 gets only a new size. Its position is not set in any of the three layouts,
         ' while the other cells are placed from Left 146 and Top 3.
-        PictureBox1.Width = www
-        PictureBox1.Height = hhh
+        PictureBox1.Width = lineW
+        PictureBox1.Height = lineH
 
 
         ' Cells are filled in reading order from the top-left. PictureBox1 takes the first cell,
         ' then PictureBox3, 4 and 5, then PictureBox27 onward. The same box therefore moves
         ' between layouts: PictureBox5 is row 2, column 1 here, but row 1, column 4 in 4×4.
         With PictureBox3      'DispImage06toPic03
-            .Width = www
-            .Height = hhh
+            .Width = lineW
+            .Height = lineH
             .Top = 3
-            .Left = 146 + www
+            .Left = 146 + lineW
         End With
 
         With PictureBox4      'DispImage07toPic04
-            .Width = www
-            .Height = hhh
+            .Width = lineW
+            .Height = lineH
             .Top = 3
-            .Left = 146 + www * 2
+            .Left = 146 + lineW * 2
         End With
         With PictureBox5      'DispImage08toPic05
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
             .Left = 146
         End With
 
         With PictureBox27      'DispImage9toPic27
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
-            .Left = 146 + www
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
+            .Left = 146 + lineW
         End With
 
         With PictureBox28   'DispImage10toPic28
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
-            .Left = 146 + www * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
+            .Left = 146 + lineW * 2
         End With
 
         With PictureBox29   'DispImage11toPic29
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
             .Left = 146
         End With
 
         With PictureBox30  'DispImage12toPic30
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
-            .Left = 146 + www
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
+            .Left = 146 + lineW
         End With
         With PictureBox31  'DispImage13toPic31
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
-            .Left = 146 + www * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
+            .Left = 146 + lineW * 2
         End With
 
 
@@ -172,113 +172,113 @@ Partial Public Class FrmMain
         PictureBox58.Visible = False  'DispImage40toPic58
 
 
-        Dim hhh As Integer
-        Dim www As Integer
+        Dim lineH As Integer
+        Dim lineW As Integer
 
         ' Four columns and four rows: a 1060-pixel-wide form gives 225-pixel cells at Left 146,
         ' 371, 596 and 821. Sixteen cells are filled, PictureBox1 plus PictureBox3–5 and
         ' PictureBox27–38.
-        www = (Me.Width - 160) / 4
-        hhh = (Me.Height - 42) / 4
+        lineW = (Me.Width - 160) / 4
+        lineH = (Me.Height - 42) / 4
 
-        PictureBox1.Width = www
-        PictureBox1.Height = hhh
+        PictureBox1.Width = lineW
+        PictureBox1.Height = lineH
 
         With PictureBox3      'DispImage06toPic03
-            .Width = www
-            .Height = hhh
+            .Width = lineW
+            .Height = lineH
             .Top = 3
-            .Left = 146 + www
+            .Left = 146 + lineW
         End With
 
         With PictureBox4      'DispImage07toPic04
-            .Width = www
-            .Height = hhh
+            .Width = lineW
+            .Height = lineH
             .Top = 3
-            .Left = 146 + www * 2
+            .Left = 146 + lineW * 2
         End With
         With PictureBox5      'DispImage08toPic05
-            .Width = www
-            .Height = hhh
+            .Width = lineW
+            .Height = lineH
             .Top = 3
-            .Left = 146 + www * 3
+            .Left = 146 + lineW * 3
         End With
 
         With PictureBox27      'DispImage9toPic27
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
             .Left = 146
         End With
 
         With PictureBox28   'DispImage10toPic28
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
-            .Left = 146 + www
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
+            .Left = 146 + lineW
         End With
 
         With PictureBox29   'DispImage11toPic29
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
-            .Left = 146 + www * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
+            .Left = 146 + lineW * 2
         End With
 
         With PictureBox30  'DispImage12toPic30
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh
-            .Left = 146 + www * 3
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH
+            .Left = 146 + lineW * 3
         End With
         With PictureBox31  'DispImage13toPic31
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
             .Left = 146
         End With
 
         With PictureBox32  'DispImage14toPic32
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
-            .Left = 146 + www
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
+            .Left = 146 + lineW
         End With
         With PictureBox33  'DispImage15toPic33
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
-            .Left = 146 + www * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
+            .Left = 146 + lineW * 2
         End With
         With PictureBox34  'DispImage16toPic34
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 2
-            .Left = 146 + www * 3
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 2
+            .Left = 146 + lineW * 3
         End With
         With PictureBox35  'DispImage17toPic35
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 3
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 3
             .Left = 146
         End With
         With PictureBox36  'DispImage18toPic36
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 3
-            .Left = 146 + www
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 3
+            .Left = 146 + lineW
         End With
         With PictureBox37  'DispImage19toPic37
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 3
-            .Left = 146 + www * 2
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 3
+            .Left = 146 + lineW * 2
         End With
         With PictureBox38  'DispImage20toPic38
-            .Width = www
-            .Height = hhh
-            .Top = 3 + hhh * 3
-            .Left = 146 + www * 3
+            .Width = lineW
+            .Height = lineH
+            .Top = 3 + lineH * 3
+            .Left = 146 + lineW * 3
         End With
 
 
@@ -472,8 +472,8 @@ Partial Public Class FrmMain
         ' the cell with its aspect kept. For a 300×225 cell and a 1200×800 picture the ratios are
         ' 0.25 and 0.28125, so 0.25 is used and the picture is drawn 300×200. A picture smaller
         ' than the cell gives a ratio above 1 and is enlarged.
-        ratioWidth = CSng(CSng(widthOrg) / CSng(width))
-        ratioHeight = CSng(CSng(heightOrg) / CSng(height))
+        ratioWidth = CSng(widthOrg) / CSng(width)
+        ratioHeight = CSng(heightOrg) / CSng(height)
 
         ratioTemp = ratioWidth
         If ratioWidth >= ratioHeight Then
@@ -562,8 +562,8 @@ Partial Public Class FrmMain
 
         ' Same fit rule as for PictureBox3. The smaller ratio is kept in gsngRatioP4 for the
         ' PictureBox4 mouse handlers.
-        ratioWidth = CSng(CSng(widthOrg) / CSng(width))
-        ratioHeight = CSng(CSng(heightOrg) / CSng(height))
+        ratioWidth = CSng(widthOrg) / CSng(width)
+        ratioHeight = CSng(heightOrg) / CSng(height)
 
         ratioTemp = ratioWidth
         If ratioWidth >= ratioHeight Then
@@ -637,8 +637,8 @@ Partial Public Class FrmMain
         height = PictureBox8.Height
 
         ' Same fit rule. The ratio is kept in gsngRatioP5 for the PictureBox5 mouse handlers.
-        ratioWidth = CSng(CSng(widthOrg) / CSng(width))
-        ratioHeight = CSng(CSng(heightOrg) / CSng(height))
+        ratioWidth = CSng(widthOrg) / CSng(width)
+        ratioHeight = CSng(heightOrg) / CSng(height)
 
         ratioTemp = ratioWidth
         If ratioWidth >= ratioHeight Then
