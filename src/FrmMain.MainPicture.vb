@@ -562,39 +562,39 @@ TAGEND1:
     '       SUB処理　PictureBox2　>　Picturebox1　２の写真を１に表示する'
     Public Sub DispPic2toPic1(ByVal pstrPathFile As String)
         Dim g As Graphics
-        Dim width1 As Long
-        Dim h1 As Long
-        Dim w21 As Long
-        Dim h21 As Long
-        Dim rtato As Single
-        Dim reta As Single
-        Dim reta_hoseno As Single
+        Dim lngBaseW As Long
+        Dim lngBaseH As Long
+        Dim lngPW As Long
+        Dim lngPH As Long
+        Dim sngRatioW As Single
+        Dim sngRatioH As Single
+        Dim sngRatio As Single
         Dim strMoji(10) As String
 
         If PictureBox2.Image Is Nothing Then Exit Sub
 
         'PictureBox2を表示すべき枠は adjust size
         'PictureBox2の大きさを保持する
-        width1 = PictureBox1.Width    '960他
-        h1 = PictureBox1.Height     '720他
-        w21 = PictureBox2.Width     '960他
-        h21 = PictureBox2.Height    '720他
+        lngBaseW = PictureBox1.Width    '960他
+        lngBaseH = PictureBox1.Height     '720他
+        lngPW = PictureBox2.Width     '960他
+        lngPH = PictureBox2.Height    '720他
         ' The fit ratio is the smaller of the width and height ratios, so the whole photo fits
         ' without distortion. For a 960x720 box, a 1600x1200 photo gives 0.6 both ways, while a
         ' 1200x1600 photo gives 0.8 and 0.45, so 0.45 is used. The ratio can exceed 1 and enlarge
         ' a small photo.
-        rtato = width1 / w21
-        reta = h1 / h21
+        sngRatioW = lngBaseW / lngPW
+        sngRatioH = lngBaseH / lngPH
 
-        reta_hoseno = rtato
+        sngRatio = sngRatioW
 
-        If rtato >= reta Then
-            reta_hoseno = reta
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
 
         ' The mouse handlers divide by this value to turn PictureBox1 coordinates back into photo
         ' pixels, so it must describe the photo now shown.
-        gsngRatioP1 = reta_hoseno
+        gsngRatioP1 = sngRatio
 
 
         With PictureBox1
@@ -612,7 +612,7 @@ TAGEND1:
                 'デバイス座標変換をリセットする'
                 .ResetTransform()
                 'PictureBox2を縮小表示する'
-                .ScaleTransform(reta_hoseno, reta_hoseno)
+                .ScaleTransform(sngRatio, sngRatio)
             End With
 
             ' Drawn at the photo's own size under the scale transform, so it lands at ratio times
