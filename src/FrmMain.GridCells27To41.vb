@@ -128,8 +128,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -149,17 +149,17 @@ Partial Public Class FrmMain
         lngPH = PictureBox59.Height
         ' This is Single division, so a source width or height of 0 gives Infinity or NaN here
         ' rather than an exception.
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
+        sngRatio = sngRatioW
         ' The smaller factor is kept so both sides fit. Example: frame 400x300, source 800x400
-        ' gives lngWk = 0.5 and lngRatio = 0.75, so 0.5 is kept. The picture is drawn 400x200, and
+        ' gives sngRatioW = 0.5 and sngRatioH = 0.75, so 0.5 is kept. The picture is drawn 400x200, and
         ' the bottom 100 rows stay in the background colour. On a tie both values are equal, so
         ' the choice does not matter.
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP27 = sngRatio  '比率計算
         With PictureBox27
@@ -214,8 +214,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -230,14 +230,14 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox28.Height
         lngPW = PictureBox60.Width
         lngPH = PictureBox60.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
+        sngRatio = sngRatioW
         ' The smaller of the width and height factors is kept so the whole picture fits the frame.
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP28 = sngRatio  '比率計算
         With PictureBox28
@@ -274,8 +274,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -290,13 +290,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox29.Height
         lngPW = PictureBox61.Width
         lngPH = PictureBox61.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP29 = sngRatio  '比率計算
         With PictureBox29
@@ -332,8 +332,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -348,13 +348,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox30.Height
         lngPW = PictureBox62.Width
         lngPH = PictureBox62.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP30 = sngRatio  '比率計算
         With PictureBox30
@@ -390,8 +390,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -406,13 +406,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox31.Height
         lngPW = PictureBox63.Width
         lngPH = PictureBox63.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP31 = sngRatio  '比率計算
         With PictureBox31
@@ -448,8 +448,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -464,13 +464,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox32.Height
         lngPW = PictureBox64.Width
         lngPH = PictureBox64.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP32 = sngRatio  '比率計算
         With PictureBox32
@@ -506,8 +506,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -522,13 +522,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox33.Height
         lngPW = PictureBox65.Width
         lngPH = PictureBox65.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP33 = sngRatio  '比率計算
         With PictureBox33
@@ -564,8 +564,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -580,13 +580,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox34.Height
         lngPW = PictureBox66.Width
         lngPH = PictureBox66.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP34 = sngRatio  '比率計算
         With PictureBox34
@@ -622,8 +622,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -638,13 +638,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox35.Height
         lngPW = PictureBox67.Width
         lngPH = PictureBox67.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP35 = sngRatio  '比率計算
         With PictureBox35
@@ -680,8 +680,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -696,13 +696,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox36.Height
         lngPW = PictureBox68.Width
         lngPH = PictureBox68.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP36 = sngRatio  '比率計算
         With PictureBox36
@@ -739,8 +739,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -755,13 +755,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox37.Height
         lngPW = PictureBox69.Width
         lngPH = PictureBox69.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP37 = sngRatio  '比率計算
         With PictureBox37
@@ -797,8 +797,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -813,13 +813,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox38.Height
         lngPW = PictureBox70.Width
         lngPH = PictureBox70.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP38 = sngRatio  '比率計算
         With PictureBox38
@@ -855,8 +855,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -871,13 +871,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox39.Height
         lngPW = PictureBox71.Width
         lngPH = PictureBox71.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP39 = sngRatio  '比率計算
         With PictureBox39
@@ -913,8 +913,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -929,13 +929,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox40.Height
         lngPW = PictureBox72.Width
         lngPH = PictureBox72.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP40 = sngRatio  '比率計算
         With PictureBox40
@@ -971,8 +971,8 @@ Partial Public Class FrmMain
         Dim objGraphics As Graphics
         Dim lngBaseH As Long
         Dim lngBaseW As Long
-        Dim lngRatio As Single
-        Dim lngWk As Single
+        Dim sngRatioH As Single
+        Dim sngRatioW As Single
         Dim lngPW As Long
         Dim lngPH As Long
         '  現在の位置に画像を表示
@@ -987,13 +987,13 @@ Partial Public Class FrmMain
         lngBaseH = PictureBox41.Height
         lngPW = PictureBox73.Width
         lngPH = PictureBox73.Height
-        lngWk = CSng(lngBaseW) / CSng(lngPW)
-        lngRatio = CSng(lngBaseH) / CSng(lngPH)
+        sngRatioW = CSng(lngBaseW) / CSng(lngPW)
+        sngRatioH = CSng(lngBaseH) / CSng(lngPH)
         '縦と横の短い方に倍率を合わせる
         Dim sngRatio As Single
-        sngRatio = lngWk
-        If lngWk >= lngRatio Then
-            sngRatio = lngRatio
+        sngRatio = sngRatioW
+        If sngRatioW >= sngRatioH Then
+            sngRatio = sngRatioH
         End If
         gsngRatioP41 = sngRatio  '比率計算
         With PictureBox41
