@@ -99,7 +99,7 @@ Partial Public Class FrmMain
         Dim j As Integer = 1
 
         Dim strMyArray(10) As String    'このサイズで　tempimageの下のフォルダーのファイルが写しこめる
-        Dim myResultFileMarch As Integer
+        Dim myResultFileMatch As Integer
 
         Dim myExt As String
         strMyArray(3) = ""
@@ -153,8 +153,8 @@ Partial Public Class FrmMain
                         ' InStr is a substring test that returns 0 when there is no match. Any
                         ' original whose whole name appears inside the chosen name is copied, so
                         ' more than one file can be copied.
-                        myResultFileMarch = InStr(strMyArray(3), strMyArray(4))
-                        If myResultFileMarch >= 1 Then
+                        myResultFileMatch = InStr(strMyArray(3), strMyArray(4))
+                        If myResultFileMatch >= 1 Then
                             ' The prefix only goes down to the second. File.Copy does not
                             ' overwrite, so copying the same file twice within one second throws.
                             Call System.IO.File.Copy(fi.FullName, ToaFolder("tempimage") & Format(Now(), "yyyyMMddHHmmss") & "_" & strMyArray(4))

@@ -549,7 +549,7 @@ Partial Public Class FrmMain
         Dim myDirectoryInfo As DirectoryInfo
         Dim fil_info As FileInfo
         Dim fs As MemoryStream
-        Dim iniSwiImage As Integer
+        Dim intResizeNo As Integer
         Dim dtmaxWrite As Date
         Dim strFileAttr(10) As String
         Dim mintWpixel, mintHPixel As Integer
@@ -620,7 +620,7 @@ Partial Public Class FrmMain
         Dim sngRatioShown As Single = gsngRatioP1
         PictureBox2.Image = Nothing
 
-        iniSwiImage = 1
+        intResizeNo = 1
         Label2.Text = "縮小枚数"
         myDirectoryInfo = New DirectoryInfo(gstrOrigPath)
         ' GetFiles returns files in no guaranteed order, so the counter in the output names
@@ -652,13 +652,13 @@ Partial Public Class FrmMain
                     ' Files left by an earlier, longer run remain, and Button20 copies them too
                     ' unless Button19 clears the folder first.
                     Call DispPic2toPic26(strDirectorySMALL & "Resize" & _
-                                Format(iniSwiImage, "0000") & "_" & strFileAttr(2) & ".jpg")
+                                Format(intResizeNo, "0000") & "_" & strFileAttr(2) & ".jpg")
 
-                    iniSwiImage = iniSwiImage + 1
+                    intResizeNo = intResizeNo + 1
 
                     ' The counter already points at the next file, so the number shown is the
                     ' count of pictures finished so far.
-                    TextBox1.Text = iniSwiImage - 1
+                    TextBox1.Text = intResizeNo - 1
                     ' DoEvents lets the count repaint during the loop, and it also lets other
                     ' buttons run while the loop is still going.
                     Application.DoEvents()
@@ -683,7 +683,7 @@ Partial Public Class FrmMain
     Public Sub DispPic2toPic26(ByVal pstrPathFile As String)
         'Pic2⇒Pic26表示 (縮小画像を縮小サイズを指定して表示)
         Dim mgraG14 As Graphics
-        Dim mlngH1, mlngW1, mlngH2, mlngW2, mlngH26, mlngW26 As Long
+        Dim mlngH2, mlngW2, mlngH26, mlngW26 As Long
         Dim msngXratio, msngYratio, msngRatio As Single
         Dim strFileAttr(10) As String
 

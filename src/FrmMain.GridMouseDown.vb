@@ -7,7 +7,6 @@ Partial Public Class FrmMain
     ''' PictureBox58. The pstrPathFile argument is not read here.
     ''' </summary>
     Public Sub DispPic90toPic58(ByVal pstrPathFile As String)
-        Dim objBitmap As Bitmap
         Dim objGraphicsL As Graphics
         Dim lngWidth As Long
         Dim lngHeight As Long

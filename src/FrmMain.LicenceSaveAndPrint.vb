@@ -268,15 +268,14 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
-        Dim MyOIC As New Form2
-        Call MyOIC.ShowDialog(Me)
-        MyOIC.Dispose()
+        Dim MyPrinterForm As New Form2
+        Call MyPrinterForm.ShowDialog(Me)
+        MyPrinterForm.Dispose()
         ' Form2 is already disposed here, so its result is read only from the shared
         ' gstrPrintMode.
         If gstrPrintMode = "NG" Then Exit Sub
 
         Dim pkSize As PaperKind
-        Dim wstrDevice() As String = New String(10) {}
 
         ' A name of two characters or fewer, including an empty one, counts as no printer chosen.
         If Len(gstrPriterName) <= 2 Then
@@ -303,13 +302,12 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
-        Dim MyOIC As New Form2
-        Call MyOIC.ShowDialog(Me)
-        MyOIC.Dispose()
+        Dim MyPrinterForm As New Form2
+        Call MyPrinterForm.ShowDialog(Me)
+        MyPrinterForm.Dispose()
         If gstrPrintMode = "NG" Then Exit Sub
 
         Dim pkSize As PaperKind
-        Dim wstrDevice() As String = New String(10) {}
 
         If Len(gstrPriterName) <= 2 Then
             MsgBox("プリンターを選択して下さい。")
@@ -328,13 +326,12 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
-        Dim MyOIC As New Form2
-        Call MyOIC.ShowDialog(Me)
-        MyOIC.Dispose()
+        Dim MyPrinterForm As New Form2
+        Call MyPrinterForm.ShowDialog(Me)
+        MyPrinterForm.Dispose()
         If gstrPrintMode = "NG" Then Exit Sub
 
         Dim pkSize As PaperKind
-        Dim wstrDevice() As String = New String(10) {}
 
         If Len(gstrPriterName) <= 2 Then
             MsgBox("プリンターを選択して下さい。")

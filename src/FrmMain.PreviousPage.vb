@@ -19,7 +19,7 @@ Partial Public Class FrmMain
         Dim sameValueCount, iStartOrder, iDispOrder As Integer
         Dim drctoryImg As System.IO.DirectoryInfo
         Dim filename() As String
-        Dim filGoUrl As FileInfo
+        Dim fInfo As FileInfo
         Dim fi3 As FileInfo
 
         ' Stays 0 when gstrMode matches no case below, and the clamp then turns it into 1.
@@ -81,11 +81,11 @@ Partial Public Class FrmMain
         ' name.
         Select Case gstrSelectedDate
             Case "全ての写真"
-                For Each filGoUrl In drctoryImg.GetFiles()
+                For Each fInfo In drctoryImg.GetFiles()
                     ' The matching cases are empty on purpose: they leave the Select and let the
                     ' file through. Other extensions, such as ".jpeg" or ".gif", go to the next
                     ' file without advancing iDispOrder, so they never take a position.
-                    Select Case filGoUrl.Extension
+                    Select Case fInfo.Extension
                         Case ".bmp"
                         Case ".jpg"
                         Case ".png"
@@ -114,8 +114,8 @@ Partial Public Class FrmMain
                             ' and then DispPicNtoPicM. The pair of numbers is fixed per slot and
                             ' is the same in every mode.
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             ' The increment sits inside each mode case, so with an unknown
@@ -126,23 +126,23 @@ Partial Public Class FrmMain
                         Case "22"
 
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 1 Then
-                                DispOneImagePic6(filGoUrl.FullName)
-                                DispPic6toPic3(filGoUrl.FullName)
+                                DispOneImagePic6(fInfo.FullName)
+                                DispPic6toPic3(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 2 Then
-                                DispOneImagePic7(filGoUrl.FullName)
-                                DispPic7toPic4(filGoUrl.FullName)
+                                DispOneImagePic7(fInfo.FullName)
+                                DispPic7toPic4(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 3 Then
-                                DispOneImagePic8(filGoUrl.FullName)
-                                DispPic8toPic5(filGoUrl.FullName)
+                                DispOneImagePic8(fInfo.FullName)
+                                DispPic8toPic5(fInfo.FullName)
                             End If
 
                             iDispOrder = iDispOrder + 1
@@ -151,51 +151,51 @@ Partial Public Class FrmMain
                         Case "33"
 
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 1 Then
-                                DispOneImagePic6(filGoUrl.FullName)
-                                DispPic6toPic3(filGoUrl.FullName)
+                                DispOneImagePic6(fInfo.FullName)
+                                DispPic6toPic3(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 2 Then
-                                DispOneImagePic7(filGoUrl.FullName)
-                                DispPic7toPic4(filGoUrl.FullName)
+                                DispOneImagePic7(fInfo.FullName)
+                                DispPic7toPic4(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 3 Then
-                                DispOneImagePic8(filGoUrl.FullName)
-                                DispPic8toPic5(filGoUrl.FullName)
+                                DispOneImagePic8(fInfo.FullName)
+                                DispPic8toPic5(fInfo.FullName)
                             End If
 
                             ' From offset 4 on the numbers follow a rule: the first call uses 55 +
                             ' k and the second 23 + k. Example: offset 4 uses 59 and 27, and
                             ' offset 8 uses 63 and 31.
                             If iDispOrder = sameValueCount + 4 Then
-                                DispOneImagePic59(filGoUrl.FullName)
-                                DispPic59toPic27(filGoUrl.FullName)
+                                DispOneImagePic59(fInfo.FullName)
+                                DispPic59toPic27(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 5 Then
-                                DispOneImagePic60(filGoUrl.FullName)
-                                DispPic60toPic28(filGoUrl.FullName)
+                                DispOneImagePic60(fInfo.FullName)
+                                DispPic60toPic28(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 6 Then
-                                DispOneImagePic61(filGoUrl.FullName)
-                                DispPic61toPic29(filGoUrl.FullName)
+                                DispOneImagePic61(fInfo.FullName)
+                                DispPic61toPic29(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 7 Then
-                                DispOneImagePic62(filGoUrl.FullName)
-                                DispPic62toPic30(filGoUrl.FullName)
+                                DispOneImagePic62(fInfo.FullName)
+                                DispPic62toPic30(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 8 Then
-                                DispOneImagePic63(filGoUrl.FullName)
-                                DispPic63toPic31(filGoUrl.FullName)
+                                DispOneImagePic63(fInfo.FullName)
+                                DispPic63toPic31(fInfo.FullName)
                             End If
 
                             iDispOrder = iDispOrder + 1
@@ -204,83 +204,83 @@ Partial Public Class FrmMain
                         Case "44"
 
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 1 Then
-                                DispOneImagePic6(filGoUrl.FullName)
-                                DispPic6toPic3(filGoUrl.FullName)
+                                DispOneImagePic6(fInfo.FullName)
+                                DispPic6toPic3(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 2 Then
-                                DispOneImagePic7(filGoUrl.FullName)
-                                DispPic7toPic4(filGoUrl.FullName)
+                                DispOneImagePic7(fInfo.FullName)
+                                DispPic7toPic4(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 3 Then
-                                DispOneImagePic8(filGoUrl.FullName)
-                                DispPic8toPic5(filGoUrl.FullName)
+                                DispOneImagePic8(fInfo.FullName)
+                                DispPic8toPic5(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 4 Then
-                                DispOneImagePic59(filGoUrl.FullName)
-                                DispPic59toPic27(filGoUrl.FullName)
+                                DispOneImagePic59(fInfo.FullName)
+                                DispPic59toPic27(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 5 Then
-                                DispOneImagePic60(filGoUrl.FullName)
-                                DispPic60toPic28(filGoUrl.FullName)
+                                DispOneImagePic60(fInfo.FullName)
+                                DispPic60toPic28(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 6 Then
-                                DispOneImagePic61(filGoUrl.FullName)
-                                DispPic61toPic29(filGoUrl.FullName)
+                                DispOneImagePic61(fInfo.FullName)
+                                DispPic61toPic29(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 7 Then
-                                DispOneImagePic62(filGoUrl.FullName)
-                                DispPic62toPic30(filGoUrl.FullName)
+                                DispOneImagePic62(fInfo.FullName)
+                                DispPic62toPic30(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 8 Then
-                                DispOneImagePic63(filGoUrl.FullName)
-                                DispPic63toPic31(filGoUrl.FullName)
+                                DispOneImagePic63(fInfo.FullName)
+                                DispPic63toPic31(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 9 Then
-                                DispOneImagePic64(filGoUrl.FullName)
-                                DispPic64toPic32(filGoUrl.FullName)
+                                DispOneImagePic64(fInfo.FullName)
+                                DispPic64toPic32(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 10 Then
-                                DispOneImagePic65(filGoUrl.FullName)
-                                DispPic65toPic33(filGoUrl.FullName)
+                                DispOneImagePic65(fInfo.FullName)
+                                DispPic65toPic33(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 11 Then
-                                DispOneImagePic66(filGoUrl.FullName)
-                                DispPic66toPic34(filGoUrl.FullName)
+                                DispOneImagePic66(fInfo.FullName)
+                                DispPic66toPic34(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 12 Then
-                                DispOneImagePic67(filGoUrl.FullName)
-                                DispPic67toPic35(filGoUrl.FullName)
+                                DispOneImagePic67(fInfo.FullName)
+                                DispPic67toPic35(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 13 Then
-                                DispOneImagePic68(filGoUrl.FullName)
-                                DispPic68toPic36(filGoUrl.FullName)
+                                DispOneImagePic68(fInfo.FullName)
+                                DispPic68toPic36(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 14 Then
-                                DispOneImagePic69(filGoUrl.FullName)
-                                DispPic69toPic37(filGoUrl.FullName)
+                                DispOneImagePic69(fInfo.FullName)
+                                DispPic69toPic37(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 15 Then
-                                DispOneImagePic70(filGoUrl.FullName)
-                                DispPic70toPic38(filGoUrl.FullName)
+                                DispOneImagePic70(fInfo.FullName)
+                                DispPic70toPic38(fInfo.FullName)
                             End If
 
                             iDispOrder = iDispOrder + 1
@@ -289,128 +289,128 @@ Partial Public Class FrmMain
                         Case "55"
 
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 1 Then
-                                DispOneImagePic6(filGoUrl.FullName)
-                                DispPic6toPic3(filGoUrl.FullName)
+                                DispOneImagePic6(fInfo.FullName)
+                                DispPic6toPic3(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 2 Then
-                                DispOneImagePic7(filGoUrl.FullName)
-                                DispPic7toPic4(filGoUrl.FullName)
+                                DispOneImagePic7(fInfo.FullName)
+                                DispPic7toPic4(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 3 Then
-                                DispOneImagePic8(filGoUrl.FullName)
-                                DispPic8toPic5(filGoUrl.FullName)
+                                DispOneImagePic8(fInfo.FullName)
+                                DispPic8toPic5(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 4 Then
-                                DispOneImagePic59(filGoUrl.FullName)
-                                DispPic59toPic27(filGoUrl.FullName)
+                                DispOneImagePic59(fInfo.FullName)
+                                DispPic59toPic27(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 5 Then
-                                DispOneImagePic60(filGoUrl.FullName)
-                                DispPic60toPic28(filGoUrl.FullName)
+                                DispOneImagePic60(fInfo.FullName)
+                                DispPic60toPic28(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 6 Then
-                                DispOneImagePic61(filGoUrl.FullName)
-                                DispPic61toPic29(filGoUrl.FullName)
+                                DispOneImagePic61(fInfo.FullName)
+                                DispPic61toPic29(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 7 Then
-                                DispOneImagePic62(filGoUrl.FullName)
-                                DispPic62toPic30(filGoUrl.FullName)
+                                DispOneImagePic62(fInfo.FullName)
+                                DispPic62toPic30(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 8 Then
-                                DispOneImagePic63(filGoUrl.FullName)
-                                DispPic63toPic31(filGoUrl.FullName)
+                                DispOneImagePic63(fInfo.FullName)
+                                DispPic63toPic31(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 9 Then
-                                DispOneImagePic64(filGoUrl.FullName)
-                                DispPic64toPic32(filGoUrl.FullName)
+                                DispOneImagePic64(fInfo.FullName)
+                                DispPic64toPic32(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 10 Then
-                                DispOneImagePic65(filGoUrl.FullName)
-                                DispPic65toPic33(filGoUrl.FullName)
+                                DispOneImagePic65(fInfo.FullName)
+                                DispPic65toPic33(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 11 Then
-                                DispOneImagePic66(filGoUrl.FullName)
-                                DispPic66toPic34(filGoUrl.FullName)
+                                DispOneImagePic66(fInfo.FullName)
+                                DispPic66toPic34(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 12 Then
-                                DispOneImagePic67(filGoUrl.FullName)
-                                DispPic67toPic35(filGoUrl.FullName)
+                                DispOneImagePic67(fInfo.FullName)
+                                DispPic67toPic35(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 13 Then
-                                DispOneImagePic68(filGoUrl.FullName)
-                                DispPic68toPic36(filGoUrl.FullName)
+                                DispOneImagePic68(fInfo.FullName)
+                                DispPic68toPic36(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 14 Then
-                                DispOneImagePic69(filGoUrl.FullName)
-                                DispPic69toPic37(filGoUrl.FullName)
+                                DispOneImagePic69(fInfo.FullName)
+                                DispPic69toPic37(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 15 Then
-                                DispOneImagePic70(filGoUrl.FullName)
-                                DispPic70toPic38(filGoUrl.FullName)
+                                DispOneImagePic70(fInfo.FullName)
+                                DispPic70toPic38(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 16 Then
-                                DispOneImagePic71(filGoUrl.FullName)
-                                DispPic71toPic39(filGoUrl.FullName)
+                                DispOneImagePic71(fInfo.FullName)
+                                DispPic71toPic39(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 17 Then
-                                DispOneImagePic72(filGoUrl.FullName)
-                                DispPic72toPic40(filGoUrl.FullName)
+                                DispOneImagePic72(fInfo.FullName)
+                                DispPic72toPic40(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 18 Then
-                                DispOneImagePic73(filGoUrl.FullName)
-                                DispPic73toPic41(filGoUrl.FullName)
+                                DispOneImagePic73(fInfo.FullName)
+                                DispPic73toPic41(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 19 Then
-                                DispOneImagePic74(filGoUrl.FullName)
-                                DispPic74toPic42(filGoUrl.FullName)
+                                DispOneImagePic74(fInfo.FullName)
+                                DispPic74toPic42(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 20 Then
-                                DispOneImagePic75(filGoUrl.FullName)
-                                DispPic75toPic43(filGoUrl.FullName)
+                                DispOneImagePic75(fInfo.FullName)
+                                DispPic75toPic43(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 21 Then
-                                DispOneImagePic76(filGoUrl.FullName)
-                                DispPic76toPic44(filGoUrl.FullName)
+                                DispOneImagePic76(fInfo.FullName)
+                                DispPic76toPic44(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 22 Then
-                                DispOneImagePic77(filGoUrl.FullName)
-                                DispPic77toPic45(filGoUrl.FullName)
+                                DispOneImagePic77(fInfo.FullName)
+                                DispPic77toPic45(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 23 Then
-                                DispOneImagePic78(filGoUrl.FullName)
-                                DispPic78toPic46(filGoUrl.FullName)
+                                DispOneImagePic78(fInfo.FullName)
+                                DispPic78toPic46(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 24 Then
-                                DispOneImagePic79(filGoUrl.FullName)
-                                DispPic79toPic47(filGoUrl.FullName)
+                                DispOneImagePic79(fInfo.FullName)
+                                DispPic79toPic47(fInfo.FullName)
                             End If
 
                             iDispOrder = iDispOrder + 1
@@ -420,183 +420,183 @@ Partial Public Class FrmMain
                         Case "66"
 
                             If iDispOrder = sameValueCount Then
-                                DispOneImagePic2(filGoUrl.FullName)
-                                DispPic2toPic1(filGoUrl.FullName)
+                                DispOneImagePic2(fInfo.FullName)
+                                DispPic2toPic1(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 1 Then
-                                DispOneImagePic6(filGoUrl.FullName)
-                                DispPic6toPic3(filGoUrl.FullName)
+                                DispOneImagePic6(fInfo.FullName)
+                                DispPic6toPic3(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 2 Then
-                                DispOneImagePic7(filGoUrl.FullName)
-                                DispPic7toPic4(filGoUrl.FullName)
+                                DispOneImagePic7(fInfo.FullName)
+                                DispPic7toPic4(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 3 Then
-                                DispOneImagePic8(filGoUrl.FullName)
-                                DispPic8toPic5(filGoUrl.FullName)
+                                DispOneImagePic8(fInfo.FullName)
+                                DispPic8toPic5(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 4 Then
-                                DispOneImagePic59(filGoUrl.FullName)
-                                DispPic59toPic27(filGoUrl.FullName)
+                                DispOneImagePic59(fInfo.FullName)
+                                DispPic59toPic27(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 5 Then
-                                DispOneImagePic60(filGoUrl.FullName)
-                                DispPic60toPic28(filGoUrl.FullName)
+                                DispOneImagePic60(fInfo.FullName)
+                                DispPic60toPic28(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 6 Then
-                                DispOneImagePic61(filGoUrl.FullName)
-                                DispPic61toPic29(filGoUrl.FullName)
+                                DispOneImagePic61(fInfo.FullName)
+                                DispPic61toPic29(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 7 Then
-                                DispOneImagePic62(filGoUrl.FullName)
-                                DispPic62toPic30(filGoUrl.FullName)
+                                DispOneImagePic62(fInfo.FullName)
+                                DispPic62toPic30(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 8 Then
-                                DispOneImagePic63(filGoUrl.FullName)
-                                DispPic63toPic31(filGoUrl.FullName)
+                                DispOneImagePic63(fInfo.FullName)
+                                DispPic63toPic31(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 9 Then
-                                DispOneImagePic64(filGoUrl.FullName)
-                                DispPic64toPic32(filGoUrl.FullName)
+                                DispOneImagePic64(fInfo.FullName)
+                                DispPic64toPic32(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 10 Then
-                                DispOneImagePic65(filGoUrl.FullName)
-                                DispPic65toPic33(filGoUrl.FullName)
+                                DispOneImagePic65(fInfo.FullName)
+                                DispPic65toPic33(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 11 Then
-                                DispOneImagePic66(filGoUrl.FullName)
-                                DispPic66toPic34(filGoUrl.FullName)
+                                DispOneImagePic66(fInfo.FullName)
+                                DispPic66toPic34(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 12 Then
-                                DispOneImagePic67(filGoUrl.FullName)
-                                DispPic67toPic35(filGoUrl.FullName)
+                                DispOneImagePic67(fInfo.FullName)
+                                DispPic67toPic35(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 13 Then
-                                DispOneImagePic68(filGoUrl.FullName)
-                                DispPic68toPic36(filGoUrl.FullName)
+                                DispOneImagePic68(fInfo.FullName)
+                                DispPic68toPic36(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 14 Then
-                                DispOneImagePic69(filGoUrl.FullName)
-                                DispPic69toPic37(filGoUrl.FullName)
+                                DispOneImagePic69(fInfo.FullName)
+                                DispPic69toPic37(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 15 Then
-                                DispOneImagePic70(filGoUrl.FullName)
-                                DispPic70toPic38(filGoUrl.FullName)
+                                DispOneImagePic70(fInfo.FullName)
+                                DispPic70toPic38(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 16 Then
-                                DispOneImagePic71(filGoUrl.FullName)
-                                DispPic71toPic39(filGoUrl.FullName)
+                                DispOneImagePic71(fInfo.FullName)
+                                DispPic71toPic39(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 17 Then
-                                DispOneImagePic72(filGoUrl.FullName)
-                                DispPic72toPic40(filGoUrl.FullName)
+                                DispOneImagePic72(fInfo.FullName)
+                                DispPic72toPic40(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 18 Then
-                                DispOneImagePic73(filGoUrl.FullName)
-                                DispPic73toPic41(filGoUrl.FullName)
+                                DispOneImagePic73(fInfo.FullName)
+                                DispPic73toPic41(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 19 Then
-                                DispOneImagePic74(filGoUrl.FullName)
-                                DispPic74toPic42(filGoUrl.FullName)
+                                DispOneImagePic74(fInfo.FullName)
+                                DispPic74toPic42(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 20 Then
-                                DispOneImagePic75(filGoUrl.FullName)
-                                DispPic75toPic43(filGoUrl.FullName)
+                                DispOneImagePic75(fInfo.FullName)
+                                DispPic75toPic43(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 21 Then
-                                DispOneImagePic76(filGoUrl.FullName)
-                                DispPic76toPic44(filGoUrl.FullName)
+                                DispOneImagePic76(fInfo.FullName)
+                                DispPic76toPic44(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 22 Then
-                                DispOneImagePic77(filGoUrl.FullName)
-                                DispPic77toPic45(filGoUrl.FullName)
+                                DispOneImagePic77(fInfo.FullName)
+                                DispPic77toPic45(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 23 Then
-                                DispOneImagePic78(filGoUrl.FullName)
-                                DispPic78toPic46(filGoUrl.FullName)
+                                DispOneImagePic78(fInfo.FullName)
+                                DispPic78toPic46(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 24 Then
-                                DispOneImagePic79(filGoUrl.FullName)
-                                DispPic79toPic47(filGoUrl.FullName)
+                                DispOneImagePic79(fInfo.FullName)
+                                DispPic79toPic47(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 25 Then
-                                DispOneImagePic80(filGoUrl.FullName)
-                                DispPic80toPic48(filGoUrl.FullName)
+                                DispOneImagePic80(fInfo.FullName)
+                                DispPic80toPic48(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 26 Then
-                                DispOneImagePic81(filGoUrl.FullName)
-                                DispPic81toPic49(filGoUrl.FullName)
+                                DispOneImagePic81(fInfo.FullName)
+                                DispPic81toPic49(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 27 Then
-                                DispOneImagePic82(filGoUrl.FullName)
-                                DispPic82toPic50(filGoUrl.FullName)
+                                DispOneImagePic82(fInfo.FullName)
+                                DispPic82toPic50(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 28 Then
-                                DispOneImagePic83(filGoUrl.FullName)
-                                DispPic83toPic51(filGoUrl.FullName)
+                                DispOneImagePic83(fInfo.FullName)
+                                DispPic83toPic51(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 29 Then
-                                DispOneImagePic84(filGoUrl.FullName)
-                                DispPic84toPic52(filGoUrl.FullName)
+                                DispOneImagePic84(fInfo.FullName)
+                                DispPic84toPic52(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 30 Then
-                                DispOneImagePic85(filGoUrl.FullName)
-                                DispPic85toPic53(filGoUrl.FullName)
+                                DispOneImagePic85(fInfo.FullName)
+                                DispPic85toPic53(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 31 Then
-                                DispOneImagePic86(filGoUrl.FullName)
-                                DispPic86toPic54(filGoUrl.FullName)
+                                DispOneImagePic86(fInfo.FullName)
+                                DispPic86toPic54(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 32 Then
-                                DispOneImagePic87(filGoUrl.FullName)
-                                DispPic87toPic55(filGoUrl.FullName)
+                                DispOneImagePic87(fInfo.FullName)
+                                DispPic87toPic55(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 33 Then
-                                DispOneImagePic88(filGoUrl.FullName)
-                                DispPic88toPic56(filGoUrl.FullName)
+                                DispOneImagePic88(fInfo.FullName)
+                                DispPic88toPic56(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 34 Then
-                                DispOneImagePic89(filGoUrl.FullName)
-                                DispPic89toPic57(filGoUrl.FullName)
+                                DispOneImagePic89(fInfo.FullName)
+                                DispPic89toPic57(fInfo.FullName)
                             End If
 
                             If iDispOrder = sameValueCount + 35 Then
-                                DispOneImagePic90(filGoUrl.FullName)
-                                DispPic90toPic58(filGoUrl.FullName)
+                                DispOneImagePic90(fInfo.FullName)
+                                DispPic90toPic58(fInfo.FullName)
                             End If
 
                             iDispOrder = iDispOrder + 1

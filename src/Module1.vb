@@ -1,7 +1,7 @@
 Module Module1
     Public TagItem(2000) As TagType
-    Public Table1(17) As String
-    Public Table2(17) As String
+    Public Table1(Arraymax1) As String
+    Public Table2(Arraymax1) As String
 
     Public gstrPriterName As String
     Public gstrPrintMode As String
